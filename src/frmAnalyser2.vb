@@ -1,0 +1,207 @@
+Public Class frmAnalyser2
+    Private objDataTable As DataTable
+    Private objDataTabletemp As DataTable
+    Private objDataTabletemp2 As DataTable
+    Private objData As CData
+    Private objData2 As CData
+    Private objDatatrades As CData
+    Private Sub Reset()
+        On Error Resume Next
+        ' If opening fails, objData keeps its previous value, which is Nothing on first load.
+        objData = New CData(Application.StartupPath & "\data\icharge.ngm")
+    End Sub
+    Private Sub AddAllTOlst(ByVal eeDB As String, ByVal eflage As Integer)
+        On Error Resume Next
+        lstNumbers.Items.Clear()
+        ' The list is always filled from shahnums for the picked date, whatever arguments are
+        ' passed.
+        objDataTabletemp = objData.QueryDatabase("SELECT distinct telnum FROM shahnums where  edate = #" & BDate.Value.Date & "# ")
+        If objDataTabletemp.Rows.Count > 0 Then
+            For I = 0 To objDataTabletemp.Rows().Count - 1
+
+                lstNumbers.Items.Add(objDataTabletemp.Rows(I)("telnum"))
+            Next
+        End If
+    End Sub
+
+    Private Sub DelFromLst(ByVal EER As String)
+        On Error Resume Next
+        Dim sIndex As Integer = 0
+        ' FindString matches by prefix and ignores case, so this removes the first sorted entry
+        ' that starts with EER. A number with no entry leaves the list unchanged.
+        sIndex = lstNumbers.FindString(EER)
+
+        If sIndex < 0 Then
+
+        Else
+
+            lstNumbers.Items.RemoveAt(sIndex)
+        End If
+        lblCount.Text = lstNumbers.Items.Count
+
+    End Sub
+
+
+
+    ''' <summary>
+    ''' This method has no error handler of its own, so an error here goes to the caller's On Error
+    ''' Resume Next, which continues after the call.
+    ''' </summary>
+    Private Sub GetAllSmsfromDB(ByVal eeDB As String, ByVal eflage As Integer)
+        Dim dtcash As New DataTable("temp")
+        dtcash.Columns.Add("الرقم")
+        dtcash.Columns.Add("التاريخ", GetType(DateTime))
+        dtcash.Columns.Add("المبلغ")
+        dtcash.Columns.Add("الرصيد")
+        dtcash.Columns.Add("نص الرسالة")
+        dtcash.Columns.Add("وقت الرسالة")
+        dtcash.Columns.Add("مسلسل")
+        Dim S1 As Integer = 0
+        If eflage = 1 Then
+            ' Only flags 1 and 2 run a query; any other value reuses the table from the previous
+            ' query.
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnumsms where  telnum =  '" & eeDB.Replace("'", "''") & "'   order by id")
+
+        ElseIf eflage = 2 Then
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnumsms where  edate = #" & BDate.Value.Date & "#  order by id")
+        End If
+        If objDataTabletemp.Rows.Count > 0 Then
+            For I = 0 To objDataTabletemp.Rows().Count - 1
+                Dim r2 As DataRow = dtcash.NewRow
+                r2.Item(0) = objDataTabletemp.Rows(I).Item("telnum")
+                r2.Item(1) = Format(objDataTabletemp.Rows(I).Item("edate"), "yyyy/MM/dd")
+                r2.Item(2) = Val(objDataTabletemp.Rows(I).Item("emony"))
+                r2.Item(3) = Val(objDataTabletemp.Rows(I).Item("balance"))
+                r2.Item(4) = objDataTabletemp.Rows(I).Item("smstxt")
+                r2.Item(5) = objDataTabletemp.Rows(I).Item("etime")
+                S1 = S1 + 1
+                r2.Item(6) = S1
+                ' Same running total as the attempts view; the caller resets the label before each
+                ' search.
+                lblTotalMony.Text = Val(lblTotalMony.Text) + Val(objDataTabletemp.Rows(I).Item("emony"))
+                dtcash.Rows.Add(r2)
+                r2 = Nothing
+                DelFromLst(objDataTabletemp.Rows(I).Item("telnum"))
+
+            Next
+        End If
+        lblC01.Text = objDataTabletemp.Rows().Count
+
+        lblCount.Text = lstNumbers.Items.Count
+        dataViewGrid.DataSource = dtcash
+        ' These widths assume the seven columns added above, in that order.
+        dataViewGrid.Columns(0).Width = 100
+        dataViewGrid.Columns(1).Width = 100
+        dataViewGrid.Columns(2).Width = 50
+        dataViewGrid.Columns(3).Width = 50
+        dataViewGrid.Columns(4).Width = 500
+        dataViewGrid.Columns(5).Width = 200
+        dataViewGrid.Columns(6).Width = 50
+
+    End Sub
+
+    Private Sub GetAllSmsfromDBEER(ByVal eeDB As String, ByVal eflage As Integer)
+        On Error Resume Next
+
+
+        Dim dtcash As New DataTable("temp")
+        dtcash.Columns.Add("الرقم")
+        dtcash.Columns.Add("التاريخ", GetType(DateTime))
+        dtcash.Columns.Add("الوقت")
+        dtcash.Columns.Add("المبلغ")
+        dtcash.Columns.Add("مسلسل")
+        Dim S1 As Integer = 0
+        If eflage = 1 Then
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnums where  telnum =  '" & eeDB.Replace("'", "''") & "'   order by id")
+
+        ElseIf eflage = 2 Then
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnums where  edate = #" & BDate.Value.Date & "#  order by id")
+        End If
+        If objDataTabletemp.Rows.Count > 0 Then
+            For I = 0 To objDataTabletemp.Rows().Count - 1
+                Dim r2 As DataRow = dtcash.NewRow
+                r2.Item(0) = objDataTabletemp.Rows(I).Item("telnum")
+                r2.Item(1) = Format(objDataTabletemp.Rows(I).Item("edate"), "yyyy/MM/dd")
+                r2.Item(2) = objDataTabletemp.Rows(I).Item("etime")
+                r2.Item(3) = Val(objDataTabletemp.Rows(I).Item("emony"))
+                S1 = S1 + 1
+                r2.Item(4) = S1
+                ' The total builds on the label's current text, so callers must set it to "0"
+                ' first. Val gives 0 for non-numeric text; rows with "50" and "25" make 75.
+                lblTotalMony.Text = Val(lblTotalMony.Text) + Val(objDataTabletemp.Rows(I).Item("emony"))
+                dtcash.Rows.Add(r2)
+                r2 = Nothing
+                DelFromLst(objDataTabletemp.Rows(I).Item("telnum"))
+
+            Next
+        End If
+        lblC01.Text = objDataTabletemp.Rows().Count
+
+        lblCount.Text = lstNumbers.Items.Count
+        dataViewGrid.DataSource = dtcash
+        ' These widths assume the five columns added above.
+        dataViewGrid.Columns(0).Width = 100
+        dataViewGrid.Columns(1).Width = 100
+        dataViewGrid.Columns(2).Width = 100
+        dataViewGrid.Columns(3).Width = 200
+        dataViewGrid.Columns(4).Width = 50
+
+    End Sub
+
+    Private Sub frmAnalyser2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        On Error Resume Next
+        Reset()
+    End Sub
+
+    Private Sub btnEdate_Click(sender As System.Object, e As System.EventArgs) Handles btnEdate.Click
+        On Error Resume Next
+
+        ' The list is rebuilt before the query so that each matching row removes its number from a
+        ' fresh list. Whatever is left are the numbers with no match.
+        AddAllTOlst("ff", 2)
+        lblTotalMony.Text = "0"
+        If RB2.Checked = True Then
+            GetAllSmsfromDB("ff", 2)
+
+        Else
+            GetAllSmsfromDBEER("ff", 2)
+        End If
+
+    End Sub
+
+    Private Sub btnTelNum_Click(sender As System.Object, e As System.EventArgs) Handles btnTelNum.Click
+        On Error Resume Next
+        If txtTelNum.Text.Trim.Length <> 11 Then
+            MsgBox("حدد رقم معين من فضلك", MsgBoxStyle.Critical, "نجم المبيعات")
+            Exit Sub
+        End If
+        ' A number search does not rebuild the list, so removals act on whatever the last date
+        ' search left in it.
+        lblTotalMony.Text = "0"
+        If RB2.Checked = True Then
+            GetAllSmsfromDB(txtTelNum.Text.Trim, 1)
+        Else
+            GetAllSmsfromDBEER(txtTelNum.Text.Trim, 1)
+        End If
+
+    End Sub
+
+    Private Sub txtTelNum_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTelNum.KeyPress
+        On Error Resume Next
+
+        If Asc(e.KeyChar) = 13 Then
+            If txtTelNum.Text.Trim.Length = 11 Then
+                btnTelNum_Click(sender, e)
+            End If
+        End If
+
+        ' Backspace and digits pass through. Any other key, Enter included, is cleared after the
+        ' Enter check runs.
+        If Asc(e.KeyChar) <> 8 Then
+            If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
+                e.KeyChar = Chr(0)
+            End If
+        End If
+    End Sub
+ 
+End Class
