@@ -10,7 +10,7 @@ Partial Class frmMain
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents btnBag As System.Windows.Forms.Button
-    Friend WithEvents bagComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbBag As System.Windows.Forms.ComboBox
     Friend WithEvents btnRets As System.Windows.Forms.Button
     Friend WithEvents cmbRets As System.Windows.Forms.ComboBox
     Friend WithEvents btnSale As System.Windows.Forms.Button

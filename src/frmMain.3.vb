@@ -639,7 +639,7 @@ Partial Public Class frmMain
     ''' decodeUsb. If the code fails that check, nothing is saved and no message is shown. The
     ''' password is stored after Encode7Bit.
     ''' </summary>
-    Private Sub btnSaveUsb_Click(sender As Object, e As EventArgs)
+    Private Sub btnSaveUsb_Click(sender As Object, e As EventArgs) Handles btnSaveUsb.Click
         On Error Resume Next
         If txtPass.Text.Trim.Length > 0 Then
             If txtUsbCode.Text.Trim.Length > 30 Then
@@ -660,11 +660,11 @@ Partial Public Class frmMain
 
         End If
     End Sub
-    Private Sub btnOpen_Click(sender As Object, e As EventArgs)
+    Private Sub btnOpen_Click(sender As Object, e As EventArgs) Handles btnOpen.Click
         OpenFileLoc()
     End Sub
 
-    Private Sub btnExport_Click(sender As Object, e As EventArgs)
+    Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
         On Error Resume Next
         If Val(lblC.Text) > 0 Then
             btnExport.Enabled = False
@@ -679,7 +679,7 @@ Partial Public Class frmMain
     ''' lstB1 and lstB2 are parallel lists kept on the same index by their selection handlers. lblC
     ''' is the running total of lstB2, so the value is subtracted before both items are removed.
     ''' </summary>
-    Private Sub btnDel_Click(sender As Object, e As EventArgs)
+    Private Sub btnDel_Click(sender As Object, e As EventArgs) Handles btnDel.Click
         On Error Resume Next
         If lstB1.SelectedIndex >= 0 Then
             lblC.Text = Val(lblC.Text) - Val(lstB2.Items(lstB2.SelectedIndex))
@@ -688,13 +688,13 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub lstB2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub lstB2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstB2.SelectedIndexChanged
         If lstB2.SelectedIndex >= 0 Then
             lstB1.SelectedIndex = lstB2.SelectedIndex
         End If
     End Sub
 
-    Private Sub lstB1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub lstB1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstB1.SelectedIndexChanged
         If lstB1.SelectedIndex >= 0 Then
             lstB2.SelectedIndex = lstB1.SelectedIndex
         End If
@@ -705,7 +705,7 @@ Partial Public Class frmMain
     ''' f1. A run number of 0 or blank uses the whole date range. Every matching number is removed
     ''' from the list.
     ''' </summary>
-    Private Sub btndell_Click(sender As Object, e As EventArgs)
+    Private Sub btndell_Click(sender As Object, e As EventArgs) Handles btndell.Click
         On Error Resume Next
         lblInfo.Text = ""
         Dim sq As String
@@ -738,11 +738,11 @@ Partial Public Class frmMain
         btnDel.Enabled = True
     End Sub
 
-    Private Sub btnAnalyser_Click(sender As Object, e As EventArgs)
+    Private Sub btnAnalyser_Click(sender As Object, e As EventArgs) Handles btnAnalyser.Click
         frmAnalyser.Show()
     End Sub
 
-    Private Sub btnEnums_Click(sender As Object, e As EventArgs)
+    Private Sub btnEnums_Click(sender As Object, e As EventArgs) Handles btnEnums.Click
         On Error Resume Next
         If Val(cmbEnums.Text) > 0 Then
             lblInfo.Text = ""
@@ -767,7 +767,7 @@ Partial Public Class frmMain
     ''' First loads every number of the run, then removes those found in shahnSms for the same run.
     ''' The order matters: removing first would leave nothing to subtract from.
     ''' </summary>
-    Private Sub btnAllNot_Click(sender As Object, e As EventArgs)
+    Private Sub btnAllNot_Click(sender As Object, e As EventArgs) Handles btnAllNot.Click
         On Error Resume Next
         If Val(cmbEnums.Text) > 0 Then
             btnEnums_Click(sender, e)
@@ -782,10 +782,14 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub btnAddTelNums_Click(sender As Object, e As EventArgs)
+    Private Sub btnAddTelNums_Click(sender As Object, e As EventArgs) Handles btnAddTelNums.Click
         frmAddTelNums.Show()
 
 
+    End Sub
+
+    Private Sub btnAnalyser2_Click(sender As Object, e As EventArgs) Handles btnAnalyser2.Click
+        frmAnalyser2.Show()
     End Sub
 
 End Class

@@ -6,7 +6,7 @@ Partial Public Class frmMain
     Friend WithEvents btnOkGo As System.Windows.Forms.Button
     Friend WithEvents lblImEi As System.Windows.Forms.Label
 
-    Private Sub btnEnumsW_Click(sender As Object, e As EventArgs)
+    Private Sub btnEnumsW_Click(sender As Object, e As EventArgs) Handles btnEnumsW.Click
         On Error Resume Next
         If Val(cmbEnumsW.Text) <= 0 Then Exit Sub
         lblInfo.Text = ""
@@ -25,7 +25,7 @@ Partial Public Class frmMain
         btnEnumsW.Enabled = True
     End Sub
 
-    Private Sub btnEbag_Click(sender As Object, e As EventArgs)
+    Private Sub btnEbag_Click(sender As Object, e As EventArgs) Handles btnEbag.Click
         On Error Resume Next
         If Val(cmbEbag.Text) <= 0 Then Exit Sub
         lblInfo.Text = ""
@@ -41,7 +41,7 @@ Partial Public Class frmMain
         btnEbag.Enabled = True
     End Sub
 
-    Private Sub btnDelCode_Click(sender As Object, e As EventArgs)
+    Private Sub btnDelCode_Click(sender As Object, e As EventArgs) Handles btnDelCode.Click
         On Error Resume Next
         ' Doubling single quotes keeps a code that contains an apostrophe inside one SQL string
         ' literal.
@@ -50,18 +50,20 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cmbIEMI_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbIEMI_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbIEMI.SelectedIndexChanged
         IMStand = cmbIEMI.Text
         lblImEi.Text = IMStand
         Call getPassFromCode(lblImEi.Text)
     End Sub
 
-    Private Sub btnNgm_Click(sender As Object, e As EventArgs)
-        frmNgm.Show()
+    Private Sub btnNgm_Click(sender As Object, e As EventArgs) Handles btnTornetra.Click
+        frmSendSmsE.Show()
+        frmSendSmsE.lblCount.Text = lblCount.Text
+        frmSendSmsE.lstNumbers.Items.AddRange(lstNumbers.Items)
 
     End Sub
 
-    Private Sub btnExportNums_Click(sender As Object, e As EventArgs)
+    Private Sub btnExportNums_Click(sender As Object, e As EventArgs) Handles btnExportNums.Click
         On Error GoTo L0
         Dim filename As String = ""
         Dim xlapp, xlbook, xlsheet As Object
@@ -128,7 +130,7 @@ L0:
 
     End Sub
 
-    Private Sub btnBalanceTra_Click(sender As Object, e As EventArgs)
+    Private Sub btnBalanceTra_Click(sender As Object, e As EventArgs) Handles btnBalanceTra.Click
         ' Val gives 0 for empty or non-numeric label text, so that also counts as no lines.
         If Val(lblCount.Text) <= 0 Then
             MsgBox("لا توجد خطوط محددة للتحويل", MsgBoxStyle.Critical, "نجم المبيعات")

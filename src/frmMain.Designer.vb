@@ -110,6 +110,7 @@ Partial Class frmMain
         Me.RBAll = New System.Windows.Forms.RadioButton()
         Me.btnAnalyser = New System.Windows.Forms.Button()
         Me.btnAddTelNums = New System.Windows.Forms.Button()
+        Me.btnAnalyser2 = New System.Windows.Forms.Button()
         Me.cmbIEMI = New System.Windows.Forms.ComboBox()
         Me.btnTornetra = New System.Windows.Forms.Button()
         Me.btnExportNums = New System.Windows.Forms.Button()
@@ -1239,6 +1240,16 @@ Partial Class frmMain
         Me.btnAddTelNums.Text = "تسجيل خطوط وكراتين للشحن الجماعى"
         Me.btnAddTelNums.UseVisualStyleBackColor = False
         '
+        'btnAnalyser2
+        '
+        Me.btnAnalyser2.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.btnAnalyser2.Location = New System.Drawing.Point(12, 291)
+        Me.btnAnalyser2.Name = "btnAnalyser2"
+        Me.btnAnalyser2.Size = New System.Drawing.Size(170, 43)
+        Me.btnAnalyser2.TabIndex = 269
+        Me.btnAnalyser2.Text = "شاشة عرض وتحليل الرسائل"
+        Me.btnAnalyser2.UseVisualStyleBackColor = False
+        '
         'cmbIEMI
         '
         Me.cmbIEMI.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
@@ -1296,6 +1307,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.btnTornetra)
         Me.Controls.Add(Me.cmbIEMI)
         Me.Controls.Add(Me.btnAddTelNums)
+        Me.Controls.Add(Me.btnAnalyser2)
         Me.Controls.Add(Me.btnAnalyser)
         Me.Controls.Add(Me.RBAll)
         Me.Controls.Add(Me.rdDormant0)

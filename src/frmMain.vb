@@ -40,16 +40,16 @@ Partial Public Class frmMain
 
     Friend WithEvents btnSaveUsb As System.Windows.Forms.Button
     Friend WithEvents tab8 As System.Windows.Forms.TabPage
-    Friend WithEvents codeLabel As System.Windows.Forms.Label
+    Friend WithEvents lblC As System.Windows.Forms.Label
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents btnExport As System.Windows.Forms.Button
     Friend WithEvents btnOpen As System.Windows.Forms.Button
     Friend WithEvents ODfile As System.Windows.Forms.OpenFileDialog
     Friend WithEvents btnDel As System.Windows.Forms.Button
-    Friend WithEvents listBox1 As System.Windows.Forms.ListBox
-    Friend WithEvents listBox2 As System.Windows.Forms.ListBox
+    Friend WithEvents lstB1 As System.Windows.Forms.ListBox
+    Friend WithEvents lstB2 As System.Windows.Forms.ListBox
     Friend WithEvents cmbColom As System.Windows.Forms.ComboBox
-    Friend WithEvents progressBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents PB1 As System.Windows.Forms.ProgressBar
     Friend WithEvents RBAll As System.Windows.Forms.RadioButton
     Friend WithEvents Label17 As System.Windows.Forms.Label
     Friend WithEvents txtPass As System.Windows.Forms.TextBox
@@ -59,8 +59,8 @@ Partial Public Class frmMain
     Friend WithEvents Label19 As System.Windows.Forms.Label
     Friend WithEvents BDatedel As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label20 As System.Windows.Forms.Label
-    Friend WithEvents radio2 As System.Windows.Forms.RadioButton
-    Friend WithEvents radio1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RB2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RB1 As System.Windows.Forms.RadioButton
     Friend WithEvents btnAnalyser As System.Windows.Forms.Button
     Friend WithEvents btnEnums As System.Windows.Forms.Button
     Friend WithEvents cmbEnums As System.Windows.Forms.ComboBox
@@ -69,6 +69,7 @@ Partial Public Class frmMain
     Friend WithEvents btnAllNot As System.Windows.Forms.Button
     Friend WithEvents Label22 As System.Windows.Forms.Label
     Friend WithEvents btnAddTelNums As System.Windows.Forms.Button
+    Friend WithEvents btnAnalyser2 As System.Windows.Forms.Button
     Friend WithEvents TabPage8 As System.Windows.Forms.TabPage
     Friend WithEvents cmbEbag As System.Windows.Forms.ComboBox
     Friend WithEvents btnEbag As System.Windows.Forms.Button
@@ -82,9 +83,9 @@ Partial Public Class frmMain
     Friend WithEvents txtUsbCode As System.Windows.Forms.ComboBox
     Friend WithEvents btnDelCode As System.Windows.Forms.Button
     Friend WithEvents cmbIEMI As System.Windows.Forms.ComboBox
-    Friend WithEvents btnNgm As System.Windows.Forms.Button
+    Friend WithEvents btnTornetra As System.Windows.Forms.Button
     Friend WithEvents btnExportNums As System.Windows.Forms.Button
-    Friend WithEvents saveFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents SFD As System.Windows.Forms.SaveFileDialog
     Friend WithEvents btnBalanceTra As System.Windows.Forms.Button
 
 End Class
