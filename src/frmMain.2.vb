@@ -515,7 +515,7 @@ HH2:
 
         For I = HexString.Length - 1 To 0 Step -1
             TempNum = HexString.Substring(I, 1)
-            If Val(TempNum) >= 0 And Val(TempNum) <= 9 Then
+            If TempNum Like "#" Then
             Else
                 Return False
             End If
