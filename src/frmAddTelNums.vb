@@ -315,11 +315,11 @@ Public Class frmAddTelNums
         btnADDAuto.Enabled = False
         Do While i < frmMain.lstNumbers.Items.Count
             txtDail.Text = frmMain.lstNumbers.Items(i)
+            ' This is counted before Addtelnumber runs, so the rollover test inside it sees the
+            ' count with this number, as in manual mode.
+            lblCount.Text = Val(lblCount.Text) + 1
             Call Addtelnumber()
             i = i + 1
-            ' This is counted after Addtelnumber returns, so the rollover test inside it sees the
-            ' count from before this number.
-            lblCount.Text = Val(lblCount.Text) + 1
             Application.DoEvents()
         Loop
         Call GetAllSmsfromDB(Val(txtEnumSH.Text))

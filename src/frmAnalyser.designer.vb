@@ -236,7 +236,7 @@ Partial Class frmAnalyser
         Me.lstStatus.Name = "lstStatus"
         Me.lstStatus.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.lstStatus.Size = New System.Drawing.Size(65, 368)
-        Me.lstStatus.Sorted = True
+        Me.lstStatus.Sorted = False
         Me.lstStatus.TabIndex = 333
         '
         'btnEqry
