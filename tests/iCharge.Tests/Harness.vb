@@ -8,11 +8,13 @@ Imports iCharge
 ''' <summary>
 ''' Runs each test on one window thread, as the program would: fresh database files, no form
 ''' left open from the test before, and every message box answered from a timer (Yes unless the
-''' test queued another answer) with its text kept in Shown.
+''' test queued another answer) with its text kept in Shown, and every file dialog given the
+''' next path in Files as a user would type it.
 ''' </summary>
 Public Module Harness
     Public ReadOnly Shown As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
+    Public ReadOnly Files As New Queue(Of String)
     Public ReadOnly DataDir As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data")
     Public ReadOnly RepoDir As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../.."))
     Private ReadOnly Work As New BlockingCollection(Of Action)
@@ -53,6 +55,7 @@ Public Module Harness
         Next
         Shown.Clear()
         Answers.Clear()
+        Files.Clear()
         publicdic.IMStand = Nothing
         publicdic.ChargePass = Nothing
         If Closer Is Nothing Then Closer = New Windows.Forms.Timer With {.Interval = 50}
@@ -74,6 +77,11 @@ Public Module Harness
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Shown.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Yes)
+            ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso Files.Count > 0 Then
+                Dim Dialog = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                Dim Field = Function(Name As String) GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)
+                CType(Field("fileNameComboBox"), ComboBox).Text = Files.Dequeue()
+                CType(Field("openSaveButton"), Button).PerformClick()
             End If
         Next
     End Sub
