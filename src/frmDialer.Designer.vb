@@ -124,7 +124,7 @@ Partial Class frmDialer
         Me.lstStatus.Name = "lstStatus"
         Me.lstStatus.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.lstStatus.Size = New System.Drawing.Size(112, 284)
-        Me.lstStatus.Sorted = true
+        Me.lstStatus.Sorted = false
         Me.lstStatus.TabIndex = 19
         '
         'GroupBox1
@@ -901,7 +901,7 @@ Partial Class frmDialer
         Me.lstStatus2.Name = "lstStatus2"
         Me.lstStatus2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.lstStatus2.Size = New System.Drawing.Size(62, 102)
-        Me.lstStatus2.Sorted = true
+        Me.lstStatus2.Sorted = false
         Me.lstStatus2.TabIndex = 336
         '
         'chkDontCharge

@@ -164,7 +164,7 @@ Partial Class frmDialerTra
         Me.lstStatus2.Name = "lstStatus2"
         Me.lstStatus2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.lstStatus2.Size = New System.Drawing.Size(62, 102)
-        Me.lstStatus2.Sorted = True
+        Me.lstStatus2.Sorted = False
         Me.lstStatus2.TabIndex = 388
         '
         'Label10
@@ -727,7 +727,7 @@ Partial Class frmDialerTra
         Me.lstStatus.Name = "lstStatus"
         Me.lstStatus.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.lstStatus.Size = New System.Drawing.Size(112, 284)
-        Me.lstStatus.Sorted = True
+        Me.lstStatus.Sorted = False
         Me.lstStatus.TabIndex = 355
         '
         'Timer1

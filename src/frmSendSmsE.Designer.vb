@@ -98,7 +98,7 @@ Partial Class frmSendSmsE
         Me.lstStatus.Name = "lstStatus"
         Me.lstStatus.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.lstStatus.Size = New System.Drawing.Size(115, 284)
-        Me.lstStatus.Sorted = True
+        Me.lstStatus.Sorted = False
         Me.lstStatus.TabIndex = 326
         '
         'Label3
