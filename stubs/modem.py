@@ -56,6 +56,8 @@ class Modem:
             number, amount = self.pending_transfer
             self.pending_transfer = None
             self.balance -= amount
+            self.receive("Etisalat", ucs2("تم تحويل %s جنيه الى 2%s رصيدك %s جنيه شكرا لاستخدامك خدمة التحويل"
+                                          % (amount_text(amount), number, amount_text(self.balance))))
             return 0, "We are processing your request"
         self.pending_transfer = None
         m = re.fullmatch(r"\*344\*2\*([^*#]+)#", request)

@@ -15,6 +15,7 @@ Public Module Harness
     Public ReadOnly Shown As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
     Public ReadOnly Files As New Queue(Of String)
+    Public EchoShown As Boolean
     Public ReadOnly DataDir As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data")
     Public ReadOnly RepoDir As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../.."))
     Private ReadOnly Work As New BlockingCollection(Of Action)
@@ -76,6 +77,7 @@ Public Module Harness
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Shown.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                If EchoShown Then Console.WriteLine(Shown.Last)
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Yes)
             ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso Files.Count > 0 Then
                 Dim Dialog = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
@@ -109,4 +111,20 @@ Public Module Harness
     Public Function CallPrivate(ByVal Target As Object, ByVal Name As String, ParamArray Args() As Object) As Object
         Return Target.GetType().GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, Args)
     End Function
+End Module
+
+''' <summary>
+''' Opens the bulk-charge screen with the IMEI given, for a test that watches from outside
+''' this process, since the program ends when the modem is refused.
+''' </summary>
+Public Module Child
+    Public Sub Main(ByVal Args() As String)
+        EchoShown = True
+        OnUi(Sub()
+                 publicdic.IMStand = Args(0)
+                 publicdic.ChargePass = ModemStandIn.Password
+                 Open(iCharge.My.MyProject.Forms.frmDialer)
+                 Console.WriteLine("still running")
+             End Sub)
+    End Sub
 End Module

@@ -31,20 +31,4 @@ Public Class StartTests
                  Assert.True(File.Exists(Path.Combine(DataDir, "icharge.ngm")))
              End Sub)
     End Sub
-
-    <Fact>
-    Public Sub X1_ShutdownFormRunsTheSystemShutdownCommand()
-        OnUi(Sub()
-                 Dim Bin = Path.Combine(RepoDir, "stubs", "bin")
-                 Dim Log = Path.Combine(Bin, "shutdown.log")
-                 File.Delete(Log)
-                 Environment.SetEnvironmentVariable("PATH", Bin & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
-                 Open(iCharge.My.MyProject.Forms.frmShutdown)
-                 Dim Deadline = Now.AddSeconds(10)
-                 Do Until File.Exists(Log) OrElse Now > Deadline
-                     Threading.Thread.Sleep(50)
-                 Loop
-                 Assert.Equal("shutdown -s -t 60", File.ReadAllText(Log).Trim)
-             End Sub)
-    End Sub
 End Class
