@@ -103,6 +103,18 @@ Public Module Harness
         Next
     End Sub
 
+    ''' <summary>Clicks the button from a timer as soon as it is enabled, as a user waiting for it would.</summary>
+    Public Sub ClickWhenEnabled(ByVal Target As Button)
+        Dim Clicker As New Windows.Forms.Timer With {.Interval = 20}
+        AddHandler Clicker.Tick, Sub()
+                                     If Target.Enabled Then
+                                         Clicker.Stop()
+                                         Target.PerformClick()
+                                     End If
+                                 End Sub
+        Clicker.Start()
+    End Sub
+
     Public Function Db(ByVal Name As String) As CData
         Return New CData(Path.Combine(DataDir, Name & ".ngm"))
     End Function

@@ -159,3 +159,42 @@ Public Class SmsTests
         End Using
     End Sub
 End Class
+
+Public Class CancelTests
+    <Fact>
+    Public Sub CancelStopsTheChargeTransferAndSmsRuns()
+        Using Modem As New ModemStandIn
+            OnUi(Sub()
+                     publicdic.IMStand = ModemStandIn.Imei
+                     publicdic.ChargePass = ModemStandIn.Password
+                     Dim d = Open(iCharge.My.MyProject.Forms.frmDialer)
+                     d.lstNumbers.Items.AddRange({"01000000001", "01000000002"})
+                     d.lblCount.Text = "2"
+                     d.txtEmony.Text = "5"
+                     ClickWhenEnabled(d.btnCancel)
+                     d.btnRun.PerformClick()
+                     Assert.Equal({"NA", "NA"}, DialerTests.Items(d.lstStatus))
+                     d.Close()
+
+                     Dim t = Open(iCharge.My.MyProject.Forms.frmDialerTra)
+                     t.lstNumbers.Items.AddRange({"01000000001", "01000000002"})
+                     t.lblCount.Text = "2"
+                     ClickWhenEnabled(t.btnCancel)
+                     t.btnRun.PerformClick()
+                     Assert.Equal({"NA", "NA"}, DialerTests.Items(t.lstStatus))
+                     t.Close()
+
+                     Dim s = Open(iCharge.My.MyProject.Forms.frmSendSmsE)
+                     s.lstNumbers.Items.AddRange({"01000000001", "01000000002"})
+                     s.lblCount.Text = "2"
+                     s.txtSMS.Text = "Hi"
+                     ClickWhenEnabled(s.btnCancel)
+                     s.btnRun.PerformClick()
+                     Assert.Equal({"NA", "NA"}, DialerTests.Items(s.lstStatus))
+                     Assert.Empty(Db("icharge").QueryDatabase("SELECT * FROM shahnT").Rows)
+                     ' A number whose request was under way when Cancel came is left unmarked; the next is never tried.
+                     Assert.DoesNotContain(Modem.Sent(), Function(x) x.Contains("01000000002"))
+                 End Sub)
+        End Using
+    End Sub
+End Class
