@@ -2,31 +2,7 @@ Imports iCharge
 
 Public Class DialerTests
     Private Shared Function Dialer(ParamArray Numbers() As String) As frmDialer
-        publicdic.IMStand = ModemStandIn.Imei
-        publicdic.ChargePass = ModemStandIn.Password
-        Dim f = Open(iCharge.My.MyProject.Forms.frmDialer)
-        f.lstNumbers.Items.AddRange(Numbers)
-        f.lblCount.Text = Numbers.Length
-        Return f
-    End Function
-
-    Public Shared Function UseShutdownStandIn() As String
-        Dim Bin = Path.Combine(RepoDir, "stubs", "bin")
-        File.Delete(Path.Combine(Bin, "shutdown.log"))
-        Environment.SetEnvironmentVariable("PATH", Bin & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
-        Return Path.Combine(Bin, "shutdown.log")
-    End Function
-
-    Public Shared Function WaitForShutdown(ByVal Log As String) As String
-        Dim Deadline = Now.AddSeconds(10)
-        Do Until File.Exists(Log) OrElse Now > Deadline
-            Application.DoEvents()
-        Loop
-        Return If(File.Exists(Log), File.ReadAllText(Log).Trim, "")
-    End Function
-
-    Public Shared Function Items(ByVal List As ListBox) As String()
-        Return List.Items.Cast(Of Object).Select(Function(x) x.ToString).ToArray
+        Return BehindCheck(iCharge.My.MyProject.Forms.frmDialer, Numbers)
     End Function
 
     Private Shared Function Rows(ByVal Sql As String) As String()

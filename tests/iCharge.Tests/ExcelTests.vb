@@ -35,14 +35,14 @@ Public Class ExcelTests
                  f.TabControl1.SelectedTab = f.tab8
                  Files.Enqueue(Path)
                  f.btnOpen.PerformClick()
-                 Assert.Equal({"S1", "S2"}, f.lstB1.Items.Cast(Of Object).Select(Function(x) x.ToString).ToArray)
-                 Assert.Equal({"3", "2"}, f.lstB2.Items.Cast(Of Object).Select(Function(x) x.ToString).ToArray)
+                 Assert.Equal({"S1", "S2"}, Items(f.lstB1))
+                 Assert.Equal({"3", "2"}, Items(f.lstB2))
                  Assert.Equal("5", f.lblC.Text)
                  f.lstB2.SelectedIndex = 1
                  f.btnDel.PerformClick()
                  Assert.Equal("3", f.lblC.Text)
                  f.btnExport.PerformClick()
-                 Assert.Equal({"01001234567", "01201234567", "01221234567"}, f.lstNumbers.Items.Cast(Of Object).Select(Function(x) x.ToString).ToArray)
+                 Assert.Equal({"01001234567", "01201234567", "01221234567"}, Items(f.lstNumbers))
                  Assert.Equal("تم استيراد جميع الخطوط بنجاح", Shown.Last)
              End Sub)
     End Sub

@@ -115,6 +115,41 @@ Public Module Harness
         Clicker.Start()
     End Sub
 
+    ''' <summary>A list's items as text.</summary>
+    Public Function Items(ByVal List As ListBox) As String()
+        Return List.Items.Cast(Of Object).Select(Function(x) x.ToString).ToArray
+    End Function
+
+    ''' <summary>
+    ''' Opens a modem screen behind the licence check, as getUsbCodes would leave it for a saved
+    ''' code (the stand-in modem's IMEI and SIM password), with the numbers the main window hands on.
+    ''' </summary>
+    Public Function BehindCheck(Of T As Form)(ByVal Screen As T, ParamArray Numbers() As String) As T
+        publicdic.IMStand = ModemStandIn.Imei
+        publicdic.ChargePass = ModemStandIn.Password
+        Open(Screen)
+        Dim Control = Function(Name As String) Screen.GetType().GetProperty(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Screen)
+        CType(Control("lstNumbers"), ListBox).Items.AddRange(Numbers)
+        CType(Control("lblCount"), Label).Text = Numbers.Length.ToString
+        Return Screen
+    End Function
+
+    ''' <summary>Puts stubs/bin first on PATH and returns the shutdown stand-in's log, emptied.</summary>
+    Public Function UseShutdownStandIn() As String
+        Dim Bin = Path.Combine(RepoDir, "stubs", "bin")
+        File.Delete(Path.Combine(Bin, "shutdown.log"))
+        Environment.SetEnvironmentVariable("PATH", Bin & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        Return Path.Combine(Bin, "shutdown.log")
+    End Function
+
+    Public Function WaitForShutdown(ByVal Log As String) As String
+        Dim Deadline = Now.AddSeconds(10)
+        Do Until File.Exists(Log) OrElse Now > Deadline
+            Application.DoEvents()
+        Loop
+        Return If(File.Exists(Log), File.ReadAllText(Log).Trim, "")
+    End Function
+
     Public Function Db(ByVal Name As String) As CData
         Return New CData(Path.Combine(DataDir, Name & ".ngm"))
     End Function

@@ -5,10 +5,6 @@ Public Class MainTests
         Return Open(iCharge.My.MyProject.Forms.frmMain)
     End Function
 
-    Private Shared Function Listed(ByVal f As frmMain) As String()
-        Return f.lstNumbers.Items.Cast(Of Object).Select(Function(x) x.ToString).ToArray
-    End Function
-
     Private Shared Sub Seed(ByVal File As String, ParamArray Sql() As String)
         Dim Data = Db(File)
         For Each s In Sql
@@ -24,7 +20,7 @@ Public Class MainTests
                  Press(f.txtDail, "0120x1234567" & vbCr)
                  Press(f.txtDail, "01001234567" & vbCr)
                  Press(f.txtDail, "01001234567" & vbCr)
-                 Assert.Equal({"01001234567", "01201234567"}, Listed(f))
+                 Assert.Equal({"01001234567", "01201234567"}, Items(f.lstNumbers))
                  Assert.Equal("2", f.lblCount.Text)
 
                  Answers.Enqueue(DialogResult.No)
@@ -33,7 +29,7 @@ Public Class MainTests
                  Assert.Equal(Drawing.Color.PaleVioletRed, f.txtDail.BackColor)
                  Assert.Contains("برقم امر شحن " & vbNewLine & "3", Shown.Single)
                  Press(f.txtDail, vbCr)
-                 Assert.Contains("01009999999", Listed(f))
+                 Assert.Contains("01009999999", Items(f.lstNumbers))
              End Sub)
     End Sub
 
@@ -46,7 +42,7 @@ Public Class MainTests
                  Assert.Empty(f.lstNumbers.Items)
                  f.txtSIM.Text = ""
                  Press(f.txtSIM, "8920020112345678" & vbCr)
-                 Assert.Equal({"01001234567"}, Listed(f))
+                 Assert.Equal({"01001234567"}, Items(f.lstNumbers))
              End Sub)
     End Sub
 
@@ -64,17 +60,17 @@ Public Class MainTests
                  f.rdActive0.Checked = True
                  f.cmbBills.Text = "101"
                  f.btnBuy.PerformClick()
-                 Assert.Equal({"01000000002"}, Listed(f))
+                 Assert.Equal({"01000000002"}, Items(f.lstNumbers))
                  f.rdDormant0.Checked = True
                  f.cmbSale.Text = "202"
                  f.btnSale.PerformClick()
-                 Assert.Equal({"01000000002", "01000000003"}, Listed(f))
+                 Assert.Equal({"01000000002", "01000000003"}, Items(f.lstNumbers))
                  f.RBAll.Checked = True
                  f.cmbRets.Text = "303"
                  f.btnRets.PerformClick()
                  f.cmbBag.Text = "5"
                  Press(f.cmbBag, vbCr)
-                 Assert.Equal({"01000000001", "01000000002", "01000000003", "01000000005"}, Listed(f))
+                 Assert.Equal({"01000000001", "01000000002", "01000000003", "01000000005"}, Items(f.lstNumbers))
              End Sub)
     End Sub
 
@@ -112,26 +108,26 @@ Public Class MainTests
                  f.cmbCCode1.SelectedItem = "12"
                  Assert.Equal("Importer A", f.cmbCName1.Text)
                  f.btnAdd1.PerformClick()
-                 Assert.Equal({"01000000001"}, Listed(f))
+                 Assert.Equal({"01000000001"}, Items(f.lstNumbers))
                  f.cmbCName1.SelectedIndex = f.cmbCName1.Items.IndexOf("0كل الوكلاء")
                  Assert.Equal("0000", f.cmbCCode1.Text)
                  f.btnAdd1.PerformClick()
-                 Assert.Equal({"01000000001", "01000000002"}, Listed(f))
+                 Assert.Equal({"01000000001", "01000000002"}, Items(f.lstNumbers))
 
                  f.TabControl1.SelectedTab = f.TabPage3
                  f.BDate2.Value = Today : f.EDate2.Value = Today
                  f.cmbCName2.SelectedItem = "Client B"
                  Assert.Equal("7", f.cmbCCode2.Text)
                  f.btnAdd2.PerformClick()
-                 Assert.Contains("01000000004", Listed(f))
-                 Assert.DoesNotContain("01000000005", Listed(f))
+                 Assert.Contains("01000000004", Items(f.lstNumbers))
+                 Assert.DoesNotContain("01000000005", Items(f.lstNumbers))
 
                  f.TabControl1.SelectedTab = f.TabPage4
                  f.BDate3.Value = Today : f.EDate3.Value = Today
                  f.cmbCCode3.SelectedItem = "3"
                  Assert.Equal("Salesman C", f.cmbCName3.Text)
                  f.btnAdd3.PerformClick()
-                 Assert.Contains("01000000005", Listed(f))
+                 Assert.Contains("01000000005", Items(f.lstNumbers))
              End Sub)
     End Sub
 
@@ -172,19 +168,19 @@ Public Class MainTests
                  f.TabControl1.SelectedTab = f.TabPage5
                  f.BDate4.Value = Today : f.EDate4.Value = Today
                  f.btnAdd4.PerformClick()
-                 Assert.Equal({"01000000001", "01000000002"}, Listed(f))
+                 Assert.Equal({"01000000001", "01000000002"}, Items(f.lstNumbers))
                  f.btnClear.PerformClick()
                  f.rdActive02.Checked = True
                  f.btnAdd4.PerformClick()
-                 Assert.Equal({"01000000002"}, Listed(f))
+                 Assert.Equal({"01000000002"}, Items(f.lstNumbers))
                  f.btnClear.PerformClick()
                  f.cmbEnums.Text = "6"
                  f.btnEnums.PerformClick()
-                 Assert.Equal({"01000000003"}, Listed(f))
+                 Assert.Equal({"01000000003"}, Items(f.lstNumbers))
                  f.btnClear.PerformClick()
                  f.cmbEnums.Text = "5"
                  f.btnAllNot.PerformClick()
-                 Assert.Equal({"01000000002"}, Listed(f))
+                 Assert.Equal({"01000000002"}, Items(f.lstNumbers))
                  Assert.Equal("1", f.lblCount.Text)
              End Sub)
     End Sub
@@ -217,10 +213,10 @@ Public Class MainTests
                  Dim f = Main()
                  f.cmbEnumsW.Text = "4"
                  f.btnEnumsW.PerformClick()
-                 Assert.Equal({"01000000001", "01000000002"}, Listed(f))
+                 Assert.Equal({"01000000001", "01000000002"}, Items(f.lstNumbers))
                  f.cmbEbag.Text = "9"
                  f.btnEbag.PerformClick()
-                 Assert.Equal({"01000000001", "01000000002", "01000000003"}, Listed(f))
+                 Assert.Equal({"01000000001", "01000000002", "01000000003"}, Items(f.lstNumbers))
              End Sub)
     End Sub
 
@@ -264,11 +260,11 @@ Public Class MainTests
                  f.BDatedel.Value = Today : f.eDatedel.Value = Today
                  f.cmbEnums2.Text = "5"
                  f.btndell.PerformClick()
-                 Assert.Equal({"01000000002", "01000000003", "01000000004"}, Listed(f))
+                 Assert.Equal({"01000000002", "01000000003", "01000000004"}, Items(f.lstNumbers))
                  f.RB2.Checked = True
                  f.cmbEnums2.Text = "0"
                  f.btndell.PerformClick()
-                 Assert.Equal({"01000000002", "01000000004"}, Listed(f))
+                 Assert.Equal({"01000000002", "01000000004"}, Items(f.lstNumbers))
                  Assert.Equal("2", f.lblCount.Text)
              End Sub)
     End Sub
@@ -280,7 +276,7 @@ Public Class MainTests
                  Press(f.txtDail, "01000000001" & vbCr & "01000000002" & vbCr)
                  f.lstNumbers.SelectedIndex = 0
                  f.btnDelOne.PerformClick()
-                 Assert.Equal({"01000000002"}, Listed(f))
+                 Assert.Equal({"01000000002"}, Items(f.lstNumbers))
                  Assert.Equal("1", f.lblCount.Text)
                  f.btnClear.PerformClick()
                  Assert.Empty(f.lstNumbers.Items)
@@ -297,7 +293,7 @@ Public Class MainTests
                  Assert.Equal("توجد ارقام غير صحيحة ولم تضاف", f.lblInfo.Text)
                  CallPrivate(f, "AddBoxToLst", "01000000001")
                  CallPrivate(f, "AddBoxToLst", "01000000001")
-                 Assert.Equal({"01000000001"}, Listed(f))
+                 Assert.Equal({"01000000001"}, Items(f.lstNumbers))
              End Sub)
     End Sub
 

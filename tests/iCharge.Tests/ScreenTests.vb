@@ -109,7 +109,7 @@ Public Class AddTelNumsTests
                  f.dataViewGrid.ClearSelection()
                  f.dataViewGrid.Rows(1).Selected = True
                  f.btnAddTolst.PerformClick()
-                 Assert.Equal({"01000000002"}, Main.lstNumbers.Items.Cast(Of Object).Select(Function(x) x.ToString).ToArray)
+                 Assert.Equal({"01000000002"}, Items(Main.lstNumbers))
                  f.dataViewGrid.ClearSelection()
                  f.btnAddTolst.PerformClick()
                  Assert.Equal(3, Main.lstNumbers.Items.Count)
@@ -134,10 +134,6 @@ Public Class AnalyserTests
         Return iCharge.My.MyProject.Forms.frmAnalyser
     End Function
 
-    Private Shared Function Left(ByVal List As ListBox) As String()
-        Return List.Items.Cast(Of Object).Select(Function(x) x.ToString).ToArray
-    End Function
-
     <Fact>
     Public Sub N1_ByOrderDateAndNumberShowsConfirmationsAndTheNumbersWithNone()
         OnUi(Sub()
@@ -146,13 +142,13 @@ Public Class AnalyserTests
                  f.btnEnums.PerformClick()
                  Dim Grid = CType(f.dataViewGrid.DataSource, DataTable)
                  Assert.Equal({"sms one", "sms two", "sms three"}, Grid.Rows.Cast(Of DataRow).Select(Function(r) r(4).ToString).ToArray)
-                 Assert.Equal({"01000000003"}, Left(f.lstNumbers))
+                 Assert.Equal({"01000000003"}, Items(f.lstNumbers))
                  Assert.Equal("3", f.lblC01.Text)
                  Assert.Equal("1", f.lblCount.Text)
 
                  f.BDate.Value = Date.Today.AddDays(-1)
                  f.btnEdate.PerformClick()
-                 Assert.Equal({"01000000004"}, Left(f.lstNumbers))
+                 Assert.Equal({"01000000004"}, Items(f.lstNumbers))
                  Assert.Equal("0", f.lblC01.Text)
 
                  f.txtTelNum.Text = "01000000004"
@@ -176,7 +172,7 @@ Public Class AnalyserTests
                  f.btnTelNum.PerformClick()
                  ' Only the date's unconfirmed numbers stay: 01000000003. Its carton is 9.
                  f.btnEqry.PerformClick()
-                 Assert.Equal({"01000000003"}, Left(f.lstNumbers))
+                 Assert.Equal({"01000000003"}, Items(f.lstNumbers))
                  Assert.Equal("9", f.lstStatus.Items(0).ToString)
              End Sub)
     End Sub
@@ -208,7 +204,7 @@ Public Class AnalyserTests
                  Dim f = iCharge.My.MyProject.Forms.frmAnalyser2
                  f.BDate.Value = Date.Today
                  f.btnEdate.PerformClick()
-                 Assert.Equal({"01000000002"}, Left(f.lstNumbers))
+                 Assert.Equal({"01000000002"}, Items(f.lstNumbers))
                  Assert.Equal("5", f.lblTotalMony.Text)
                  Assert.Equal("1", f.lblC01.Text)
                  f.RB1.Checked = True

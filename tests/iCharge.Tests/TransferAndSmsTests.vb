@@ -2,12 +2,7 @@ Imports iCharge
 
 Public Class TransferTests
     Private Shared Function Transfer(ParamArray Numbers() As String) As frmDialerTra
-        publicdic.IMStand = ModemStandIn.Imei
-        publicdic.ChargePass = ModemStandIn.Password
-        Dim f = Open(iCharge.My.MyProject.Forms.frmDialerTra)
-        f.lstNumbers.Items.AddRange(Numbers)
-        f.lblCount.Text = Numbers.Length
-        Return f
+        Return BehindCheck(iCharge.My.MyProject.Forms.frmDialerTra, Numbers)
     End Function
 
     <Fact>
@@ -31,8 +26,8 @@ Public Class TransferTests
                      Dim f = Transfer("01000000001", "01000000002", "01000000003")
                      f.txtEmony.Text = "3"
                      f.btnRun.PerformClick()
-                     Assert.Equal({"OK", "OK", "Charged B4"}, DialerTests.Items(f.lstStatus))
-                     Assert.Equal({"01000000003"}, DialerTests.Items(f.lstNumbers2))
+                     Assert.Equal({"OK", "OK", "Charged B4"}, Items(f.lstStatus))
+                     Assert.Equal({"01000000003"}, Items(f.lstNumbers2))
                      Assert.Equal({"01000000001|3|2", "01000000002|3|2"}, Db("icharge").QueryDatabase("SELECT telnum, emony, enum FROM shahnT where enum = 2 order by telnum").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray)
                      Assert.Equal("2", f.ChargedCountLabel.Text)
                      Assert.Equal("1", f.RemainingCountLabel.Text)
@@ -41,7 +36,7 @@ Public Class TransferTests
                      Assert.Equal("244", f.lblBalance.Text)
 
                      f.btnDelOK.PerformClick()
-                     Assert.Equal({"01000000003"}, DialerTests.Items(f.lstNumbers))
+                     Assert.Equal({"01000000003"}, Items(f.lstNumbers))
                      Assert.Equal("1", f.lblCount.Text)
                      f.lstNumbers.SelectedIndex = 0
                      f.btnDelOne.PerformClick()
@@ -55,11 +50,11 @@ Public Class TransferTests
     Public Sub T4_ShutsDownAfterTheRunWhenTicked()
         Using Modem As New ModemStandIn
             OnUi(Sub()
-                     Dim Log = DialerTests.UseShutdownStandIn()
+                     Dim Log = UseShutdownStandIn()
                      Dim f = Transfer("01000000001")
                      f.chkShutDown.Checked = True
                      f.btnRun.PerformClick()
-                     Assert.Equal("shutdown -s -t 60", DialerTests.WaitForShutdown(Log))
+                     Assert.Equal("shutdown -s -t 60", WaitForShutdown(Log))
                  End Sub)
         End Using
     End Sub
@@ -75,13 +70,13 @@ Public Class TransferTests
                      Press(Main.txtDail, "01000000001" & vbCr)
                      Main.btnBalanceTra.PerformClick()
                      Dim t = iCharge.My.MyProject.Forms.frmDialerTra
-                     Assert.Equal({"01000000001"}, DialerTests.Items(t.lstNumbers))
+                     Assert.Equal({"01000000001"}, Items(t.lstNumbers))
                      Assert.Equal("Connected", t.lblConnect.Text)
                      Assert.False(Main.Visible)
                      t.Close()
                      Main.btnTornetra.PerformClick()
                      Dim s = iCharge.My.MyProject.Forms.frmSendSmsE
-                     Assert.Equal({"01000000001"}, DialerTests.Items(s.lstNumbers))
+                     Assert.Equal({"01000000001"}, Items(s.lstNumbers))
                      Assert.Equal("1", s.lblCount.Text)
                      Assert.Equal("Connected", s.lblConnect.Text)
                  End Sub)
@@ -91,10 +86,7 @@ End Class
 
 Public Class SmsTests
     Private Shared Function Sender(ParamArray Numbers() As String) As frmSendSmsE
-        publicdic.IMStand = ModemStandIn.Imei
-        Dim f = Open(iCharge.My.MyProject.Forms.frmSendSmsE)
-        f.lstNumbers.Items.AddRange(Numbers)
-        f.lblCount.Text = Numbers.Length
+        Dim f = BehindCheck(iCharge.My.MyProject.Forms.frmSendSmsE, Numbers)
         f.TXTp1.Text = "10"
         f.TXTp2.Text = "200"
         f.lblAvgWait.Text = "200"
@@ -120,12 +112,12 @@ Public Class SmsTests
                      Dim f = Sender("01000000001", "01000000002", "01000000003")
                      f.txtNumbers.Text = "2"
                      f.btnDelToNum.PerformClick()
-                     Assert.Equal({"01000000002", "01000000003"}, DialerTests.Items(f.lstNumbers))
+                     Assert.Equal({"01000000002", "01000000003"}, Items(f.lstNumbers))
                      f.chkLang.Checked = False
                      f.txtSMS.Text = "Hello @ 5$"
                      Assert.Equal("10/160 ( 1 ) ", f.lblSmsLength.Text)
                      f.btnRun.PerformClick()
-                     Assert.Equal({"SENT", "SENT"}, DialerTests.Items(f.lstStatus))
+                     Assert.Equal({"SENT", "SENT"}, Items(f.lstStatus))
                      Assert.Equal("2", f.lblC01.Text)
                      Assert.Equal("0", f.lblC02.Text)
 
@@ -149,12 +141,12 @@ Public Class SmsTests
     Public Sub S3_ShutsDownAfterTheRunWhenTicked()
         Using Modem As New ModemStandIn
             OnUi(Sub()
-                     Dim Log = DialerTests.UseShutdownStandIn()
+                     Dim Log = UseShutdownStandIn()
                      Dim f = Sender("01000000001")
                      f.txtSMS.Text = "Hi"
                      f.chkShutDown.Checked = True
                      f.btnRun.PerformClick()
-                     Assert.Equal("shutdown -s -t 60", DialerTests.WaitForShutdown(Log))
+                     Assert.Equal("shutdown -s -t 60", WaitForShutdown(Log))
                  End Sub)
         End Using
     End Sub
@@ -165,32 +157,25 @@ Public Class CancelTests
     Public Sub CancelStopsTheChargeTransferAndSmsRuns()
         Using Modem As New ModemStandIn
             OnUi(Sub()
-                     publicdic.IMStand = ModemStandIn.Imei
-                     publicdic.ChargePass = ModemStandIn.Password
-                     Dim d = Open(iCharge.My.MyProject.Forms.frmDialer)
-                     d.lstNumbers.Items.AddRange({"01000000001", "01000000002"})
-                     d.lblCount.Text = "2"
+                     Dim Numbers = {"01000000001", "01000000002"}
+                     Dim d = BehindCheck(iCharge.My.MyProject.Forms.frmDialer, Numbers)
                      d.txtEmony.Text = "5"
                      ClickWhenEnabled(d.btnCancel)
                      d.btnRun.PerformClick()
-                     Assert.Equal({"NA", "NA"}, DialerTests.Items(d.lstStatus))
+                     Assert.Equal({"NA", "NA"}, Items(d.lstStatus))
                      d.Close()
 
-                     Dim t = Open(iCharge.My.MyProject.Forms.frmDialerTra)
-                     t.lstNumbers.Items.AddRange({"01000000001", "01000000002"})
-                     t.lblCount.Text = "2"
+                     Dim t = BehindCheck(iCharge.My.MyProject.Forms.frmDialerTra, Numbers)
                      ClickWhenEnabled(t.btnCancel)
                      t.btnRun.PerformClick()
-                     Assert.Equal({"NA", "NA"}, DialerTests.Items(t.lstStatus))
+                     Assert.Equal({"NA", "NA"}, Items(t.lstStatus))
                      t.Close()
 
-                     Dim s = Open(iCharge.My.MyProject.Forms.frmSendSmsE)
-                     s.lstNumbers.Items.AddRange({"01000000001", "01000000002"})
-                     s.lblCount.Text = "2"
+                     Dim s = BehindCheck(iCharge.My.MyProject.Forms.frmSendSmsE, Numbers)
                      s.txtSMS.Text = "Hi"
                      ClickWhenEnabled(s.btnCancel)
                      s.btnRun.PerformClick()
-                     Assert.Equal({"NA", "NA"}, DialerTests.Items(s.lstStatus))
+                     Assert.Equal({"NA", "NA"}, Items(s.lstStatus))
                      Assert.Empty(Db("icharge").QueryDatabase("SELECT * FROM shahnT").Rows)
                      ' A number whose request was under way when Cancel came is left unmarked; the next is never tried.
                      Assert.DoesNotContain(Modem.Sent(), Function(x) x.Contains("01000000002"))
