@@ -15,7 +15,8 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Opens the three local databases under the data folder next to the executable. objData holds
-    ''' cards, top-ups and people, objData2 holds numsSaved, and objData3 holds OptionsUsb.
+    ''' cards, people and ckcallsarch, objData2 holds numsSaved, and objData3 holds OptionsUsb and
+    ''' the charge records (shahnT, shahnSms) that the dialers write.
     ''' </summary>
     Private Sub Reset()
         On Error Resume Next
@@ -56,7 +57,7 @@ Partial Public Class frmMain
     Private Function chktelNumFoundsms(ByVal eetel As String) As Boolean
         On Error Resume Next
 
-        objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnSms where  telnum = '" & Replace(eetel, "'", "''") & "'")
+        objDataTabletemp = objData3.QueryDatabase("SELECT * FROM shahnSms where  telnum = '" & Replace(eetel, "'", "''") & "'")
 
         If objDataTabletemp.Rows.Count > 0 Then
 
@@ -561,7 +562,7 @@ HH2:
             cmbBag.Items.Add(objDataTabletemp.Rows(i).Item("Bag"))
         Next
 
-        objDataTabletemp = objData.QueryDatabase("SELECT distinct Enum FROM shahnT ")
+        objDataTabletemp = objData3.QueryDatabase("SELECT distinct Enum FROM shahnT ")
 
         For i = 0 To objDataTabletemp.Rows.Count - 1
             cmbEnums.Items.Add(objDataTabletemp.Rows(i).Item("Enum"))

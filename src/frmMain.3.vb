@@ -515,7 +515,7 @@ Partial Public Class frmMain
 
         btnAdd4.Enabled = False
 
-        objDataTabletemp = objData.QueryDatabase(sq)
+        objDataTabletemp = objData3.QueryDatabase(sq)
         If objDataTabletemp.Rows.Count > 0 Then
 
             For I = 0 To objDataTabletemp.Rows.Count - 1
@@ -728,7 +728,7 @@ Partial Public Class frmMain
 
         btnDel.Enabled = False
 
-        objDataTabletemp = objData.QueryDatabase(sq)
+        objDataTabletemp = objData3.QueryDatabase(sq)
         If objDataTabletemp.Rows.Count > 0 Then
 
             For I = 0 To objDataTabletemp.Rows.Count - 1
@@ -752,7 +752,7 @@ Partial Public Class frmMain
             btnEnums.Enabled = False
 
 
-            objDataTabletemp = objData.QueryDatabase(sq)
+            objDataTabletemp = objData3.QueryDatabase(sq)
             If objDataTabletemp.Rows.Count > 0 Then
 
                 For I = 0 To objDataTabletemp.Rows.Count - 1
@@ -772,7 +772,7 @@ Partial Public Class frmMain
         If Val(cmbEnums.Text) > 0 Then
             btnEnums_Click(sender, e)
             Dim sq As String = "SELECT distinct telnum FROM shahnSms where  f1 = " & Val(cmbEnums.Text) & ""
-            objDataTabletemp = objData.QueryDatabase(sq)
+            objDataTabletemp = objData3.QueryDatabase(sq)
             If objDataTabletemp.Rows.Count > 0 Then
 
                 For I = 0 To objDataTabletemp.Rows.Count - 1

@@ -4,6 +4,4 @@ CREATE TABLE CARDSOUTCLIRET (telnum TEXT, enum NUMERIC, simsss NUMERIC);
 CREATE TABLE IMPORTERS (ecode TEXT, ename TEXT);
 CREATE TABLE SELMEN (ecode TEXT, ename TEXT);
 CREATE TABLE saleMens (ecode TEXT, ename TEXT);
-CREATE TABLE shahnT (etime TEXT, ckdate DATETIME, enum NUMERIC, emony NUMERIC, telnum TEXT);
-CREATE TABLE shahnSms (id INTEGER PRIMARY KEY AUTOINCREMENT, etime TEXT, edate DATETIME, smstxt TEXT, emony NUMERIC, balance NUMERIC, f1 NUMERIC, telnum TEXT);
 CREATE TABLE ckcallsarch (telnum TEXT, state NUMERIC);

@@ -15,7 +15,7 @@ Public Class MainTests
     <Fact>
     Public Sub M2_DialBoxAddsElevenDigitNumbersSortedAndAsksAboutChargedOnes()
         OnUi(Sub()
-                 Seed("mainvalue", "insert into shahnSms (telnum, emony, f1, etime, edate) values ('01009999999', 5, 3, '10:00', #" & Date.Today & "#)")
+                 Seed("icharge", "insert into shahnSms (telnum, emony, f1, etime, edate) values ('01009999999', 5, 3, '10:00', #" & Date.Today & "#)")
                  Dim f = Main()
                  Press(f.txtDail, "0120x1234567" & vbCr)
                  Press(f.txtDail, "01001234567" & vbCr)
@@ -155,11 +155,12 @@ Public Class MainTests
     Public Sub M6_ChargeMachineTabAddsChargedNumbersAndOrders()
         OnUi(Sub()
                  Dim Today = Date.Today
-                 Dim Rows As New List(Of String) From {
-                     "insert into shahnT (telnum, ckdate, enum) values ('01000000001', #" & Today & "#, 5)",
-                     "insert into shahnT (telnum, ckdate, enum) values ('01000000002', #" & Today & "#, 5)",
-                     "insert into shahnT (telnum, ckdate, enum) values ('01000000003', #" & Today.AddDays(-3) & "#, 6)",
-                     "insert into shahnSms (telnum, f1) values ('01000000001', 5)"}
+                 Seed("icharge",
+                      "insert into shahnT (telnum, ckdate, enum) values ('01000000001', #" & Today & "#, 5)",
+                      "insert into shahnT (telnum, ckdate, enum) values ('01000000002', #" & Today & "#, 5)",
+                      "insert into shahnT (telnum, ckdate, enum) values ('01000000003', #" & Today.AddDays(-3) & "#, 6)",
+                      "insert into shahnSms (telnum, f1) values ('01000000001', 5)")
+                 Dim Rows As New List(Of String)
                  For i = 1 To 10
                      Rows.Add("insert into ckcallsarch (telnum, state) values ('01000000002', 2)")
                  Next
@@ -247,7 +248,7 @@ Public Class MainTests
     Public Sub M10_DeleteTabRemovesChargedOrConfirmedNumbers()
         OnUi(Sub()
                  Dim Today = Date.Today
-                 Seed("mainvalue",
+                 Seed("icharge",
                       "insert into shahnT (telnum, ckdate, enum) values ('01000000001', #" & Today & "#, 5)",
                       "insert into shahnT (telnum, ckdate, enum) values ('01000000002', #" & Today & "#, 6)",
                       "insert into shahnSms (telnum, edate, f1) values ('01000000003', #" & Today & "#, 6)",

@@ -11,7 +11,7 @@ Public Class StartTests
                  Main.DatabaseCommand("insert into CARDSIN (telnum, enum, Bag) values ('01001234567', 101, 5)")
                  Main.DatabaseCommand("insert into CARDSOUTCLI (telnum, enum) values ('01001234568', 202)")
                  Main.DatabaseCommand("insert into CARDSOUTCLIRET (telnum, enum) values ('01001234569', 303)")
-                 Main.DatabaseCommand("insert into shahnT (telnum, enum) values ('01001234567', 9)")
+                 Db("icharge").DatabaseCommand("insert into shahnT (telnum, enum) values ('01001234567', 9)")
                  Db("svalues").DatabaseCommand("insert into numsSaved (enums, ebag, telnum) values (4, 8, '01001234567')")
 
                  Dim f = Open(iCharge.My.MyProject.Forms.frmMain)
