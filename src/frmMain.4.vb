@@ -57,6 +57,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnNgm_Click(sender As Object, e As EventArgs) Handles btnTornetra.Click
+        ' As for the transfer screen, a modem code of 5 characters or fewer is treated as not set.
+        If lblImEi.Text.Length <= 5 Then
+            MsgBox("ادخل الكود الخاص بالمودم فى الاعدادات واعد تشغيل البرنامج", MsgBoxStyle.Critical, "نجم المبيعات")
+            Exit Sub
+        End If
         frmSendSmsE.Show()
         frmSendSmsE.lblCount.Text = lblCount.Text
         frmSendSmsE.lstNumbers.Items.AddRange(lstNumbers.Items)

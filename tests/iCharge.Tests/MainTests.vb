@@ -299,7 +299,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub M13_M14_ChargeAndTransferScreensRefuseWithoutNumbersOrModemCode()
+    Public Sub M13_M14_M15_ChargeTransferAndSmsScreensRefuseWithoutNumbersOrModemCode()
         OnUi(Sub()
                  Dim f = Main()
                  f.btnOkGo.PerformClick()
@@ -307,14 +307,17 @@ Public Class MainTests
                  Press(f.txtDail, "01000000001" & vbCr)
                  f.btnOkGo.PerformClick()
                  f.btnBalanceTra.PerformClick()
+                 f.btnTornetra.PerformClick()
                  ' A code is there, the password is not.
                  f.lblImEi.Text = "modem code"
                  publicdic.ChargePass = ""
                  f.btnOkGo.PerformClick()
                  Assert.Equal({"لا توجد خطوط محددة للشحن", "لا توجد خطوط محددة للتحويل",
                                "ادخل الكود الخاص بالمودم فى الاعدادات واعد تشغيل البرنامج", "ادخل الكود الخاص بالمودم فى الاعدادات واعد تشغيل البرنامج",
+                               "ادخل الكود الخاص بالمودم فى الاعدادات واعد تشغيل البرنامج",
                                "ادخل كلمة المرور لشريحة الطاير فى الاعدادات واعد تشغيل البرنامج"}, Shown.ToArray)
                  Assert.True(f.Visible)
+                 Assert.DoesNotContain("frmSendSmsE", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name))
              End Sub)
     End Sub
 
