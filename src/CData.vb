@@ -6,7 +6,8 @@ Imports Mono.Data.Sqlite
 ''' One database file of the program. The .ngm files are SQLite databases; a file that does not
 ''' exist is made from the .sql schema of the same name beside it. The forms' SQL is written for
 ''' Jet, so each statement has its #date# literals turned into parameters before it runs, and
-''' Jet's val() is there as a function. SQL errors are thrown to the caller.
+''' Jet's val() is there as a function. Values given after a query's SQL are bound in order to
+''' @p0, @p1 and so on. SQL errors are thrown to the caller.
 ''' </summary>
 Public Class CData
     ' A quoted string is matched first so that a # inside it is left alone.
@@ -25,11 +26,11 @@ Public Class CData
         End If
     End Sub
 
-    Public Function QueryDatabase(ByVal Sql As String) As DataTable
+    Public Function QueryDatabase(ByVal Sql As String, ParamArray Values() As Object) As DataTable
         Dim Table As New DataTable
         Using Connection As New SqliteConnection(ConnectionString)
             Connection.Open()
-            Using Adapter As New SqliteDataAdapter(MakeCommand(Sql, Connection))
+            Using Adapter As New SqliteDataAdapter(MakeCommand(Sql, Connection, Values))
                 Adapter.Fill(Table)
             End Using
         End Using
@@ -39,11 +40,11 @@ Public Class CData
     Public Sub DatabaseCommand(ByVal Sql As String)
         Using Connection As New SqliteConnection(ConnectionString)
             Connection.Open()
-            MakeCommand(Sql, Connection).ExecuteNonQuery()
+            MakeCommand(Sql, Connection, {}).ExecuteNonQuery()
         End Using
     End Sub
 
-    Private Function MakeCommand(ByVal Sql As String, ByVal Connection As SqliteConnection) As SqliteCommand
+    Private Function MakeCommand(ByVal Sql As String, ByVal Connection As SqliteConnection, ByVal Values() As Object) As SqliteCommand
         Dim Command As New SqliteCommand(Connection)
         Command.CommandText = JetLiteral.Replace(Sql, Function(m As Match)
                                                            Dim Value As Date
@@ -52,6 +53,9 @@ Public Class CData
                                                            Command.Parameters.AddWithValue(Name, Value)
                                                            Return Name
                                                        End Function)
+        For i = 0 To Values.Length - 1
+            Command.Parameters.AddWithValue("@p" & i, Values(i))
+        Next
         Return Command
     End Function
 

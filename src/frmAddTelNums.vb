@@ -25,7 +25,7 @@ Public Class frmAddTelNums
 
 
         End If
-        lblCount.Text = frmMain.lstNumbers.Items.Count
+        frmMain.lblCount.Text = frmMain.lstNumbers.Items.Count
         ' Lets the main list and the label repaint while the calling loop runs.
         Application.DoEvents()
     End Sub
@@ -88,26 +88,26 @@ Public Class frmAddTelNums
             Exit Sub
         End If
         ' btnADDAuto.Enabled doubles as the mode flag. It is False only while btnADDAuto_Click
-        ' runs its loop, so during that loop the 11-character check, the duplicate lookup and the
-        ' grid reload below are all skipped.
+        ' runs its loop, so during that loop the 11-character check and the grid reload below are
+        ' skipped, and the duplicate lookup gives no message (AutoFlag).
         If txtDail.Text.Trim.Length <> 11 And btnADDAuto.Enabled Then
             MsgBox("الرقم غير سليم", vbCritical, "نجم المبيعات")
             txtDail.BackColor = Color.PaleVioletRed
             Exit Sub
         End If
-        If btnADDAuto.Enabled Then
-            If chktelNumFound(txtDail.Text.Trim) Then
-                txtDail.BackColor = Color.PaleVioletRed
-                Exit Sub
-            End If
+        If chktelNumFound(txtDail.Text.Trim) Then
+            txtDail.BackColor = Color.PaleVioletRed
+            Exit Sub
         End If
         AddTelNum(txtDail.Text.Trim)
         If btnADDAuto.Enabled Then
             GetAllSmsfromDB(Val(txtEnumSH.Text))
+        Else
+            lblCount.Text = Val(lblCount.Text) + 1
         End If
         txtDail.BackColor = Color.PaleGreen
         ' Carton rollover uses lblCount, which holds the batch count. In manual mode it was just
-        ' refreshed by GetAllSmsfromDB; in auto mode the caller's loop sets it. With 100 per
+        ' refreshed by GetAllSmsfromDB; in auto mode it was just raised by one. With 100 per
         ' carton, the save that brings the count to 100 moves txtEbag to the next carton. A blank
         ' or zero capacity turns rollover off.
         If Val(txtEbagC.Text) > 0 Then
@@ -315,9 +315,6 @@ Public Class frmAddTelNums
         btnADDAuto.Enabled = False
         Do While i < frmMain.lstNumbers.Items.Count
             txtDail.Text = frmMain.lstNumbers.Items(i)
-            ' This is counted before Addtelnumber runs, so the rollover test inside it sees the
-            ' count with this number, as in manual mode.
-            lblCount.Text = Val(lblCount.Text) + 1
             Call Addtelnumber()
             i = i + 1
             Application.DoEvents()

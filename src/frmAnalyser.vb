@@ -118,6 +118,8 @@ Public Class frmAnalyser
         If I = -1 Then
         Else
             lstNumbers.Items.RemoveAt(I)
+            ' Its status row goes too, so the two lists stay paired by index.
+            lstStatus.Items.RemoveAt(I)
 
         End If
 
@@ -320,6 +322,7 @@ Public Class frmAnalyser
         ' SaveAs writes the chosen file, leaving the template under reports unchanged.
         xlWorkBook.SaveAs(savefile_name)
         xlWorkBook.Close()
+        xlApp.Quit()
 
 
         releaseObject(xlApp)
@@ -334,6 +337,7 @@ Public Class frmAnalyser
         End If
         Exit Sub
 L0:
+        If xlApp IsNot Nothing Then xlApp.Quit()
         Me.Cursor = Cursors.Default
         MsgBox("حدث خطء", MsgBoxStyle.Critical, "نجم المبيعات")
     End Sub

@@ -44,10 +44,11 @@ Public Class frmAnalyser2
 
 
     ''' <summary>
-    ''' This method has no error handler of its own, so an error here goes to the caller's On Error
-    ''' Resume Next, which continues after the call.
+    ''' As in GetAllSmsfromDBEER, an error in one row does not stop the grid, the total and the list
+    ''' from being brought up to date.
     ''' </summary>
     Private Sub GetAllSmsfromDB(ByVal eeDB As String, ByVal eflage As Integer)
+        On Error Resume Next
         Dim dtcash As New DataTable("temp")
         dtcash.Columns.Add("الرقم")
         dtcash.Columns.Add("التاريخ", GetType(DateTime))

@@ -226,16 +226,16 @@ Public Class frmDialerTra
             lblElapsTime.Text = GetTimeElpsFromNum(ElapsTimec)
             ' Skipped until at least one charge is counted, so the division never uses zero.
             If Val(ChargedCountLabel.Text) >= 1 Then
-                ' The divisor 10140017 is also used when converting back below and in
-                ' GetTimeElpsFromNum; change them together. With 300 units elapsed over 15
-                ' charges, SpeedInSecs is 20 and SpeedInHours is Int(3600 / 20 * 1.4) = 252.
-                SpeedInSecs = Int(ElapsTimec / 10140017 / Val(ChargedCountLabel.Text))
+                ' Ticks become seconds here, when converting back below and in GetTimeElpsFromNum.
+                ' With 300 s elapsed over 15 charges, SpeedInSecs is 20 and SpeedInHours is
+                ' Int(3600 / 20) = 180.
+                SpeedInSecs = Int(ElapsTimec / TimeSpan.TicksPerSecond / Val(ChargedCountLabel.Text))
                 ' Below 1 the previous SpeedInHours is kept, which is 0 on the first pass.
                 If Not SpeedInSecs < 1 Then _
-                    SpeedInHours = Int(3600 / SpeedInSecs * 1.4)
+                    SpeedInHours = Int(3600 / SpeedInSecs)
                 lblTestSpeed.Text = SpeedInHours & " /Hr"
                 RemTimeInSecs = Val(RemainingCountLabel.Text) * SpeedInSecs
-                lblRemTime.Text = GetTimeElpsFromNum(RemTimeInSecs * 10140017)
+                lblRemTime.Text = GetTimeElpsFromNum(RemTimeInSecs * TimeSpan.TicksPerSecond)
                 lblFinTime.Text = DateAdd(DateInterval.Second, RemTimeInSecs, Now).ToString
             End If
 chargandg:
@@ -250,12 +250,12 @@ EndofAll:
     End Sub
 
     ''' <summary>
-    ''' Converts back with the same divisor as TestNumbers; 3725 units format as "01:02:05".
+    ''' Converts ticks back to seconds as TestNumbers does; 3725 s format as "01:02:05".
     ''' </summary>
     Private Function GetTimeElpsFromNum(EE As Long) As String
         On Error Resume Next
         Dim TimeXFhou As String
-        Dim EEs As Long = EE / 10140017
+        Dim EEs As Long = EE / TimeSpan.TicksPerSecond
         Dim RemTimeInHours As Integer
         Dim RemTimeInMin As Integer
         Dim RemTimeInRSec As Integer
@@ -670,10 +670,9 @@ EndEndp:
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         On Error Resume Next
         ' Takes effect when TestNumbers next checks EndTheRun, after the current number's request
-        ' returns.
+        ' returns. Run stays disabled until the run under way ends and enables it.
         CancelFlag = True
         EndTheRun = 1
-        btnRun.Enabled = True
         btnCancel.Enabled = False
     End Sub
 

@@ -213,6 +213,7 @@ Partial Public Class frmMain
 
 
         xlbk.Close()
+        xlApp.Quit()
         releaseObject(xlApp)
         releaseObject(xlbk)
         releaseObject(xlws)
@@ -226,6 +227,7 @@ Partial Public Class frmMain
         Exit Sub
 
 hh:
+        If xlApp IsNot Nothing Then xlApp.Quit()
         Cursor = Cursors.Default
         MsgBox("حدث خطء", vbCritical, "نجم المبيعات")
     End Sub
@@ -339,9 +341,9 @@ Check1:
         xlws = xlbk.Worksheets(ee)
 
 
-        ' An empty cell has a value of Nothing, so ToString raises and control lands at HH2. That
-        ' ends this sheet's scan the same way a short value does.
-        Do Until xlws.Range(cmbColom.Text & gg.ToString).value.ToString.Trim.Length < 9
+        ' An empty cell has a value of Nothing, which & "" turns into "". That ends this sheet's
+        ' scan the same way a short value does, with no error left pending for the next sheet.
+        Do Until (xlws.Range(cmbColom.Text & gg.ToString).value & "").ToString.Trim.Length < 9
             gg += 1
         Loop
 
@@ -372,6 +374,7 @@ HH2:
         End If
 
         xlbk.Close()
+        xlApp.Quit()
         releaseObject(xlApp)
         releaseObject(xlbk)
         releaseObject(xlws)
@@ -535,6 +538,8 @@ HH2:
         cmbBag.Items.Clear()
         cmbEnumsW.Items.Clear()
         cmbEbag.Items.Clear()
+        cmbEnums.Items.Clear()
+        cmbEnums2.Items.Clear()
 
         Dim i As Integer
 

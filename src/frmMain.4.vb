@@ -46,6 +46,10 @@ Partial Public Class frmMain
         ' Doubling single quotes keeps a code that contains an apostrophe inside one SQL string
         ' literal.
         objData3.DatabaseCommand("delete from OptionsUsb where usbcode = '" & txtUsbCode.Text.Trim.Replace("'", "''") & "' ")
+        If Err.Number <> 0 Then
+            MsgBox("حدث خطء", MsgBoxStyle.Critical, "نجم المبيعات")
+            Exit Sub
+        End If
         MsgBox("تم الحذف", MsgBoxStyle.Information, "نجم المبيعات")
 
     End Sub
@@ -119,7 +123,8 @@ Partial Public Class frmMain
         xlbook.SaveAs(filename)
         xlbook.Close()
 
-        ' Releasing the COM references lets the Excel process exit instead of staying in memory.
+        ' Quit ends the Excel process, and releasing the COM references lets it go from memory.
+        xlapp.Quit()
         releaseObject(xlapp)
         releaseObject(xlbook)
         releaseObject(xlsheet)
@@ -129,6 +134,7 @@ Partial Public Class frmMain
         MsgBox("تم تصدير جميع الارقام بنجاح", MsgBoxStyle.Information, "نجم المبيعات")
         Exit Sub
 L0:
+        If xlapp IsNot Nothing Then xlapp.Quit()
         Cursor = Cursors.Default
         MsgBox("حدث خطء", MsgBoxStyle.Critical, "نجم المبيعات")
 

@@ -21,6 +21,7 @@ Public Class frmSendSmsE
     Dim ElapsTimec As Long
 
     Dim SmsMaxLength As Integer
+    Dim SendFailed As Boolean
 
     Dim msgIndex As Integer
     Dim DataCodingSchem As Integer
@@ -113,7 +114,7 @@ Public Class frmSendSmsE
             ' Cancel is seen here through DoEvents. The current number is then left without a
             ' "SENT" mark.
             If EndTheRun = 1 Then Exit Do
-            lstStatus.Items.Item(msgi) = "SENT"
+            lstStatus.Items.Item(msgi) = If(SendFailed, "ERROR", "SENT")
 
 ENDTHIS:
             If lblConnect.Text = "ERROR" Then
@@ -125,12 +126,12 @@ ENDTHIS:
             lblElapsTime.Text = GetTimeElpsFromNum(ElapsTimec)
             If Val(lblC01.Text) < 1 Then GoTo NextStep
 
-            rtime = Int(ElapsTimec / 10140017 / Val(lblC01.Text))
-            If rtime >= 1 Then Ssp = Int(3600 / rtime * 1.4)
+            rtime = Int(ElapsTimec / TimeSpan.TicksPerSecond / Val(lblC01.Text))
+            If rtime >= 1 Then Ssp = Int(3600 / rtime)
 
             lblTestSpeed.Text = Ssp & " /Hr"
             Dim astime As Long = Val(lblC02.Text) * rtime
-            lblRemTime.Text = GetTimeElpsFromNum(astime * 10140017)
+            lblRemTime.Text = GetTimeElpsFromNum(astime * TimeSpan.TicksPerSecond)
 
             lblFinTime.Text = DateAdd(DateInterval.Second, astime, Now).ToString
 
@@ -151,7 +152,7 @@ EndStep:
         Dim rts As String
         Dim Fsecc, Fminc, Fhorc As Integer
         Dim sec As Long
-        sec = EE / 10140017
+        sec = EE / TimeSpan.TicksPerSecond
         Fhorc = Int(sec / 3600)
         sec = sec - (Fhorc * 3600)
         Fminc = Int(sec / 60)
@@ -165,7 +166,10 @@ EndStep:
         On Error Resume Next
         Thread.Sleep(Val(TXTp1.Text))
 
+        SendFailed = False
         SendSMS(txtSMS.Text.Trim, EE)
+        ' A message the modem refused is not counted as sent.
+        If SendFailed Then Exit Sub
         lblC01.Text = Val(lblC01.Text) + 1
         ' Remaining is the total count minus the count sent.
         lblC02.Text = Val(lblCount.Text) - Val(lblC01.Text)
@@ -305,8 +309,9 @@ EndStep:
 
         Thread.Sleep(Val(lblAvgWait.Text))
         Application.DoEvents()
-        ' The reply is read and not inspected.
+        ' An error reply (no credit, no network) marks the message as not sent.
         XX = SP1.ReadExisting
+        If XX.Contains("ERROR") Then SendFailed = True
 
     End Sub
     Private Sub TryToConnect()
@@ -322,7 +327,8 @@ EndStep:
         For Each queryObj In myPort
             ' The port name is taken from the device name by removing the fixed text, the brackets
             ' and the spaces. For example, "... Interface (COM5)" becomes "COM5".
-            If CStr(queryObj.Properties("name").Value).Contains("HUAWEI Mobile Connect - 3G PC UI Interface") Then
+            ' InStr takes a device with no name as "".
+            If InStr(CStr(queryObj.Properties("name").Value), "HUAWEI Mobile Connect - 3G PC UI Interface") > 0 Then
 
                 usedk = CStr(queryObj.Properties("name").Value)
                 PS = usedk
@@ -499,7 +505,6 @@ EndStep:
         On Error Resume Next
         CancelFlag = True
         EndTheRun = 1
-        btnRun.Enabled = True
         btnCancel.Enabled = False
     End Sub
 
@@ -512,9 +517,9 @@ EndStep:
         On Error Resume Next
         Dim cfsi As Integer
 
-        ' One part is added after the whole parts. For example, 70 characters with a limit of 70
-        ' shows "70/140 ( 2 )".
-        cfsi = Int(txtSMS.Text.Length / SmsMaxLength) + 1
+        ' A text of up to one limit is one part, and each further limit or part of it adds one. For
+        ' example, 70 characters with a limit of 70 shows "70/70 ( 1 )" and 71 shows "71/140 ( 2 )".
+        cfsi = Int(Math.Max(txtSMS.Text.Length - 1, 0) / SmsMaxLength) + 1
 
 
         lblSmsLength.Text = txtSMS.Text.Length.ToString & "/" & (cfsi * SmsMaxLength).ToString & " ( " & cfsi.ToString & " ) "

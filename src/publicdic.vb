@@ -128,7 +128,7 @@ Module publicdic
 
     Public Function StrToByteArray(ByVal str As String) As Byte()
         Dim returnByte() As Byte = New Byte(10000) {}
-        ReDim returnByte((str.Length - 1) / 2)
+        ReDim returnByte(str.Length \ 2 - 1)
         For i As Integer = 0 To str.Length - 1 Step 2
             ' Byte.Parse throws on any non-hex pair.
             returnByte(i / 2) = System.Byte.Parse(str.Substring(i, 2), System.Globalization.NumberStyles.HexNumber)
@@ -145,8 +145,8 @@ Module publicdic
     End Function
     Public Function chkMsgCode(ByVal str As String) As Boolean
         For k = 0 To str.Length - 1
-            ' Only the upper bound 'F' (70) is checked. An empty string returns True.
-            If Strings.Asc(str.Substring(k, 1).ToUpper) > 70 Then
+            ' Each character must be a hex digit. An empty string returns True.
+            If Not str.Substring(k, 1).ToUpper Like "[0-9A-F]" Then
                 Return False
             End If
         Next

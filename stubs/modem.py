@@ -5,7 +5,8 @@ It opens a pseudo-terminal, prints the path of its serial side first, and answer
 commands that the charge, transfer and SMS screens send: identity (AT+CIMI, AT+CGSN), signal
 (AT+CSQ), USSD (AT+CUSD) with a balance it keeps, the SIM's two message stores in text mode
 (AT+CPMS, AT+CMGR, AT+CMGD) and sending in PDU mode (AT+CMGS), where each SMS is decoded and
-recorded as one JSON line {"to": ..., "text": ...} in the log file.
+recorded as one JSON line {"to": ..., "text": ...} in the log file; with the balance used up the
+network refuses SMS (+CMS ERROR).
 """
 import argparse
 import json
@@ -200,6 +201,9 @@ def main():
                     break
                 body, pending = pending.split(b"\x1a", 1)
                 pdu = None
+                if modem.balance <= 0:
+                    os.write(master, b"\r\n+CMS ERROR: 500\r\n")
+                    continue
                 modem.submit(body.decode("ascii").strip())
                 os.write(master, ("\r\n+CMGS: %d\r\n\r\nOK\r\n" % modem.reference).encode())
                 continue

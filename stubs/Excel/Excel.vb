@@ -12,19 +12,31 @@ Imports NPOI.XSSF.UserModel
 Public Class Application
     Public Property DisplayAlerts As Boolean = True
     Public ReadOnly Property Workbooks As New Workbooks
+
+    ''' <summary>Ends this Excel: the workbooks still open are closed without saving.</summary>
+    Public Sub Quit()
+        For Each Book In Workbooks.Opened.ToArray
+            Book.Close()
+        Next
+    End Sub
 End Class
 
 Public Class Workbooks
+    Friend ReadOnly Opened As New List(Of Workbook)
+
     Public Function Open(ByVal Filename As String) As Workbook
-        Return New Workbook(WorkbookFactory.Create(New MemoryStream(File.ReadAllBytes(Workbook.LocalPath(Filename)))))
+        Opened.Add(New Workbook(WorkbookFactory.Create(New MemoryStream(File.ReadAllBytes(Workbook.LocalPath(Filename)))), Me))
+        Return Opened.Last
     End Function
 End Class
 
 Public Class Workbook
     Private Book As IWorkbook
+    Private ReadOnly Owner As Workbooks
 
-    Friend Sub New(ByVal Book As IWorkbook)
+    Friend Sub New(ByVal Book As IWorkbook, ByVal Owner As Workbooks)
         Me.Book = Book
+        Me.Owner = Owner
     End Sub
 
     Friend Shared Function LocalPath(ByVal Filename As String) As String
@@ -64,6 +76,7 @@ Public Class Workbook
 
     Public Sub Close()
         Book.Close()
+        Owner.Opened.Remove(Me)
     End Sub
 End Class
 

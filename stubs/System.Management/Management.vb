@@ -1,7 +1,8 @@
 ' Stand-in for WMI's System.Management, whose searcher Mono leaves unimplemented. It holds only
 ' what the screens' TryToConnect call: a "SELECT * FROM Win32_PnPEntity" query answers one
 ' device for each name in the environment variable PNP_DEVICES (names separated by ";"), each
-' with its "name" property. Any other query answers no device.
+' with its "name" property; an empty name stands for a device that has none. Any other query
+' answers no device.
 Imports System.Collections
 Imports System.Collections.Generic
 
@@ -15,8 +16,8 @@ Public Class ManagementObjectSearcher
     Public Function [Get]() As ManagementObjectCollection
         Dim Found As New List(Of ManagementObject)
         If Query.Trim.Equals("SELECT * FROM Win32_PnPEntity", StringComparison.OrdinalIgnoreCase) Then
-            For Each Name In If(Environment.GetEnvironmentVariable("PNP_DEVICES"), "").Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
-                Found.Add(New ManagementObject(Name))
+            For Each Name In If(Environment.GetEnvironmentVariable("PNP_DEVICES"), "").Split(";"c)
+                Found.Add(New ManagementObject(If(Name = "", Nothing, Name)))
             Next
         End If
         Return New ManagementObjectCollection(Found)

@@ -45,10 +45,14 @@ Public Class DialerTests
             OnUi(Sub()
                      Dim f = Dialer("01000000001", "01000000002", "01000000003")
                      f.txtEmony.Text = "5"
+                     ' As an earlier run with confirmations missing leaves it: the run turns it off.
+                     f.Timer2.Enabled = True
                      f.btnRun.PerformClick()
+                     Assert.False(f.Timer2.Enabled)
                      Assert.Equal({"OK", "OK", "ERROR"}, Items(f.lstStatus))
                      Assert.Equal({"01000000001|5|1", "01000000002|5|1"}, Rows("SELECT telnum, emony, enum FROM shahnT order by telnum"))
                      Assert.Equal({"01000000001|5|7|1", "01000000002|5|2|1"}, Rows("SELECT telnum, emony, balance, f1 FROM shahnSms order by telnum"))
+                     Assert.Equal("تم شحن 5 جنيه للرقم 01000000001 رصيدك 7 جنيه شكرا لاستخدامك خدمة الشحن", Rows("SELECT smstxt FROM shahnSms order by telnum")(0))
                      Assert.Equal("2", f.lblC01.Text)
                      Assert.Equal("1", f.lblC02.Text)
                      Assert.Equal("10", f.lblC03.Text)
@@ -103,9 +107,13 @@ Public Class DialerTests
     Public Sub D4_ReadSmsReconcileAndTheClosingQuestion()
         Using Modem As New ModemStandIn
             OnUi(Sub()
-                     Dim f = Dialer("01000000001")
+                     Dim f = Dialer("01000000001", "01000000002")
                      f.txtEmony.Text = "5"
-                     Assert.Equal("OK", CallPrivate(f, "chargeThisNumber", "01000000001"))
+                     ' Its estimate after 10 charged (weighted by 1.428333) is the 490 the modem keeps.
+                     f.lblFirstBalance.Text = "504.28"
+                     CallPrivate(f, "ClearlstStatus")
+                     f.lstStatus.Items(0) = CallPrivate(f, "chargeThisNumber", "01000000001")
+                     Assert.Equal("OK", f.lstStatus.Items(0))
                      CallPrivate(f, "AdjTelNum", "01000000001")
                      Answers.Enqueue(DialogResult.No)
                      f.Close()
@@ -115,6 +123,12 @@ Public Class DialerTests
                      Assert.Equal({"01000000001|5|495"}, Rows("SELECT telnum, emony, balance FROM shahnSms"))
                      f.btnDoAll.PerformClick()
                      Assert.StartsWith("كل رسائل التاكيد وصلت كاملة", f.txtInfo.Text)
+                     ' The second number's confirmation is lost: Do All records one in its place.
+                     f.lstStatus.Items(1) = CallPrivate(f, "chargeThisNumber", "01000000002")
+                     CallPrivate(f, "AdjTelNum", "01000000002")
+                     f.btnDelAll.PerformClick()
+                     f.btnDoAll.PerformClick()
+                     Assert.Equal({"01000000002|5|1|تم اضافتها بمعرفة المستخدم"}, Rows("SELECT telnum, emony, f1, smstxt FROM shahnSms where telnum = '01000000002'"))
                      f.btnSmsAnalyser.PerformClick()
                      Assert.Contains(Application.OpenForms.Cast(Of Form), Function(x) x.Name = "frmAnalyser")
                      f.Close()

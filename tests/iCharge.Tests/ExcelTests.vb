@@ -18,10 +18,12 @@ Public Class ExcelTests
     Public Sub M8_ImportCountsEachSheetDropsOneAndImportsTheNumbers()
         OnUi(Sub()
                  Dim Book As New XSSFWorkbook()
-                 Dim Values = {New Object() {1001234567.0, 121234567.0, "01501234567", "123", 1209999999.0}, New Object() {1111111111.0, 1009999999.0}}
+                 ' Sheet S1's column ends at an empty cell; the number after it is not counted.
+                 Dim Values = {New Object() {1001234567.0, 121234567.0, "01501234567", Nothing, 1209999999.0}, New Object() {1111111111.0, 1009999999.0}}
                  For s = 0 To 1
                      Dim Sheet = Book.CreateSheet("S" & (s + 1))
                      For r = 0 To Values(s).Length - 1
+                         If Values(s)(r) Is Nothing Then Continue For
                          Dim Cell = Sheet.CreateRow(r).CreateCell(0)
                          If TypeOf Values(s)(r) Is Double Then Cell.SetCellValue(CDbl(Values(s)(r))) Else Cell.SetCellValue(CStr(Values(s)(r)))
                      Next

@@ -103,13 +103,17 @@ Public Module Harness
         Next
     End Sub
 
-    ''' <summary>Clicks the button from a timer as soon as it is enabled, as a user waiting for it would.</summary>
-    Public Sub ClickWhenEnabled(ByVal Target As Button)
+    ''' <summary>
+    ''' Clicks the button from a timer as soon as it is enabled, as a user waiting for it would, and
+    ''' then Next if that is enabled at once.
+    ''' </summary>
+    Public Sub ClickWhenEnabled(ByVal Target As Button, Optional ByVal [Next] As Button = Nothing)
         Dim Clicker As New Windows.Forms.Timer With {.Interval = 20}
         AddHandler Clicker.Tick, Sub()
                                      If Target.Enabled Then
                                          Clicker.Stop()
                                          Target.PerformClick()
+                                         If [Next] IsNot Nothing AndAlso [Next].Enabled Then [Next].PerformClick()
                                      End If
                                  End Sub
         Clicker.Start()

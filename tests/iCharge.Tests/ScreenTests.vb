@@ -97,19 +97,22 @@ Public Class AddTelNumsTests
     <Fact>
     Public Sub R4_SavesTheMainListIntoTheBatchAndSendsGridNumbersBack()
         OnUi(Sub()
+                 Db("svalues").DatabaseCommand("insert into numsSaved (enums, ebag, telnum) values (1, 1, '01000000002')")
                  Dim f = Screen()
                  Dim Main = iCharge.My.MyProject.Forms.frmMain
-                 Press(Main.txtDail, "01000000001" & vbCr & "01000000002" & vbCr & "01000000003" & vbCr)
+                 Press(Main.txtDail, "01000000001" & vbCr & "01000000002" & vbCr & "01000000003" & vbCr & "01000000004" & vbCr)
                  f.txtEbagC.Text = "2"
                  f.btnADDAuto.PerformClick()
-                 Assert.Equal({"01000000001", "01000000002"}, Saved("enums = 1 and ebag = 1"))
-                 Assert.Equal({"01000000003"}, Saved("enums = 1 and ebag = 2"))
+                 ' 01000000002 is stored already: it is not saved again, nor counted in the carton.
+                 Assert.Equal({"01000000001", "01000000003"}, Saved("enums = 2 and ebag = 2"))
+                 Assert.Equal({"01000000004"}, Saved("enums = 2 and ebag = 3"))
+                 Assert.Single(Saved("telnum = '01000000002'"))
 
                  Main.btnClear.PerformClick()
                  f.dataViewGrid.ClearSelection()
                  f.dataViewGrid.Rows(1).Selected = True
                  f.btnAddTolst.PerformClick()
-                 Assert.Equal({"01000000002"}, Items(Main.lstNumbers))
+                 Assert.Equal({"01000000003"}, Items(Main.lstNumbers))
                  f.dataViewGrid.ClearSelection()
                  f.btnAddTolst.PerformClick()
                  Assert.Equal(3, Main.lstNumbers.Items.Count)
@@ -173,7 +176,9 @@ Public Class AnalyserTests
                  ' Only the date's unconfirmed numbers stay: 01000000003. Its carton is 9.
                  f.btnEqry.PerformClick()
                  Assert.Equal({"01000000003"}, Items(f.lstNumbers))
-                 Assert.Equal("9", f.lstStatus.Items(0).ToString)
+                 Assert.Equal({"9"}, Items(f.lstStatus))
+                 f.lstStatus.SelectedIndex = f.lstStatus.Items.Count - 1
+                 Assert.Equal(0, f.lstNumbers.SelectedIndex)
              End Sub)
     End Sub
 

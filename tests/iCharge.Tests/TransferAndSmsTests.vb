@@ -94,8 +94,9 @@ Public Class SmsTests
     End Function
 
     <Fact>
-    Public Sub S1_ConnectsToTheHuaweiPort()
+    Public Sub S1_ConnectsToTheHuaweiPortPastADeviceWithNoName()
         Using Modem As New ModemStandIn
+            Environment.SetEnvironmentVariable("PNP_DEVICES", ";" & Environment.GetEnvironmentVariable("PNP_DEVICES"))
             OnUi(Sub()
                      Dim f = Sender()
                      Assert.Equal("Connected", f.lblConnect.Text)
@@ -138,6 +139,20 @@ Public Class SmsTests
     End Sub
 
     <Fact>
+    Public Sub S2_AMessageTheNetworkRefusesIsNotCountedAsSent()
+        Using Modem As New ModemStandIn(0)
+            OnUi(Sub()
+                     Dim f = Sender("01000000001")
+                     f.txtSMS.Text = "Hi"
+                     f.btnRun.PerformClick()
+                     Assert.Equal({"ERROR"}, Items(f.lstStatus))
+                     Assert.Equal("0", f.lblC01.Text)
+                     Assert.Empty(Modem.Sent())
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub S3_ShutsDownAfterTheRunWhenTicked()
         Using Modem As New ModemStandIn
             OnUi(Sub()
@@ -153,6 +168,8 @@ Public Class SmsTests
 End Class
 
 Public Class CancelTests
+    ' Run is pressed again right after Cancel: it stays disabled until the run under way has ended,
+    ' so the number whose request is pending is not sent a second time.
     <Fact>
     Public Sub CancelStopsTheChargeTransferAndSmsRuns()
         Using Modem As New ModemStandIn
@@ -160,20 +177,20 @@ Public Class CancelTests
                      Dim Numbers = {"01000000001", "01000000002"}
                      Dim d = BehindCheck(iCharge.My.MyProject.Forms.frmDialer, Numbers)
                      d.txtEmony.Text = "5"
-                     ClickWhenEnabled(d.btnCancel)
+                     ClickWhenEnabled(d.btnCancel, d.btnRun)
                      d.btnRun.PerformClick()
                      Assert.Equal({"NA", "NA"}, Items(d.lstStatus))
                      d.Close()
 
                      Dim t = BehindCheck(iCharge.My.MyProject.Forms.frmDialerTra, Numbers)
-                     ClickWhenEnabled(t.btnCancel)
+                     ClickWhenEnabled(t.btnCancel, t.btnRun)
                      t.btnRun.PerformClick()
                      Assert.Equal({"NA", "NA"}, Items(t.lstStatus))
                      t.Close()
 
                      Dim s = BehindCheck(iCharge.My.MyProject.Forms.frmSendSmsE, Numbers)
                      s.txtSMS.Text = "Hi"
-                     ClickWhenEnabled(s.btnCancel)
+                     ClickWhenEnabled(s.btnCancel, s.btnRun)
                      s.btnRun.PerformClick()
                      Assert.Equal({"NA", "NA"}, Items(s.lstStatus))
                      Assert.Empty(Db("icharge").QueryDatabase("SELECT * FROM shahnT").Rows)
