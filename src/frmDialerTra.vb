@@ -203,9 +203,6 @@ Public Class frmDialerTra
             lstNumbers.SelectedIndex = I
             msgReply = chargeThisNumber(lstNumbers.Items.Item(I))
             Application.DoEvents()
-            ' A cancel seen here exits before the reply is stored, so this number stays NA and is
-            ' not recorded in shahnT, whatever the modem answered.
-            If EndTheRun = 1 Then Exit Do
             lstStatus.Items(I) = msgReply
             ' Any reply other than NA or ERROR, UnKhown included, is written to shahnT and counted
             ' as charged. Totals and the skip check in later runs therefore treat it as a
@@ -213,6 +210,8 @@ Public Class frmDialerTra
             If msgReply <> "NA" And msgReply <> "ERROR" Then
                 AdjTelNum(lstNumbers.Items.Item(I))
             End If
+            ' A cancel seen above ends the run once this number's reply is stored.
+            If EndTheRun = 1 Then Exit Do
             Application.DoEvents()
             If lblConnect.Text = "ERROR" Then
                 txtInfo.Text = "مشكلة فى الخط والمودم" & vbCrLf _

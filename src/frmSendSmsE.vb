@@ -111,10 +111,9 @@ Public Class frmSendSmsE
             If Not lstStatus.Items.Item(msgi) = "NA" Then GoTo ENDTHIS
 
             chargeThisNumber(lstNumbers.Items.Item(msgi))
-            ' Cancel is seen here through DoEvents. The current number is then left without a
-            ' "SENT" mark.
-            If EndTheRun = 1 Then Exit Do
             lstStatus.Items.Item(msgi) = If(SendFailed, "ERROR", "SENT")
+            ' Cancel is seen here through DoEvents. The run ends once the current number is marked.
+            If EndTheRun = 1 Then Exit Do
 
 ENDTHIS:
             If lblConnect.Text = "ERROR" Then

@@ -103,22 +103,6 @@ Public Module Harness
         Next
     End Sub
 
-    ''' <summary>
-    ''' Clicks the button from a timer as soon as it is enabled, as a user waiting for it would, and
-    ''' then Next if that is enabled at once.
-    ''' </summary>
-    Public Sub ClickWhenEnabled(ByVal Target As Button, Optional ByVal [Next] As Button = Nothing)
-        Dim Clicker As New Windows.Forms.Timer With {.Interval = 20}
-        AddHandler Clicker.Tick, Sub()
-                                     If Target.Enabled Then
-                                         Clicker.Stop()
-                                         Target.PerformClick()
-                                         If [Next] IsNot Nothing AndAlso [Next].Enabled Then [Next].PerformClick()
-                                     End If
-                                 End Sub
-        Clicker.Start()
-    End Sub
-
     ''' <summary>A list's items as text.</summary>
     Public Function Items(ByVal List As ListBox) As String()
         Return List.Items.Cast(Of Object).Select(Function(x) x.ToString).ToArray

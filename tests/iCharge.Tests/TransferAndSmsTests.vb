@@ -168,34 +168,49 @@ Public Class SmsTests
 End Class
 
 Public Class CancelTests
-    ' Run is pressed again right after Cancel: it stays disabled until the run under way has ended,
-    ' so the number whose request is pending is not sent a second time.
+    ''' <summary>
+    ''' Clicks Cancel from a timer once the run shows Number under way, as a user watching it would,
+    ''' and presses Run again if that is enabled at once.
+    ''' </summary>
+    Private Shared Sub CancelUnderWay(ByVal Progress As Label, ByVal Number As String, ByVal Cancel As Button, ByVal Run As Button)
+        Dim Clicker As New Windows.Forms.Timer With {.Interval = 20}
+        AddHandler Clicker.Tick, Sub()
+                                     If Progress.Text.Contains(Number) Then
+                                         Clicker.Stop()
+                                         Cancel.PerformClick()
+                                         If Run.Enabled Then Run.PerformClick()
+                                     End If
+                                 End Sub
+        Clicker.Start()
+    End Sub
+
+    ' The number under way keeps its result and the run stops there. Run stays disabled until the
+    ' run has ended, so nothing is sent twice.
     <Fact>
     Public Sub CancelStopsTheChargeTransferAndSmsRuns()
         Using Modem As New ModemStandIn
             OnUi(Sub()
-                     Dim Numbers = {"01000000001", "01000000002"}
-                     Dim d = BehindCheck(iCharge.My.MyProject.Forms.frmDialer, Numbers)
+                     Dim d = BehindCheck(iCharge.My.MyProject.Forms.frmDialer, "01000000001", "01000000002")
                      d.txtEmony.Text = "5"
-                     ClickWhenEnabled(d.btnCancel, d.btnRun)
+                     CancelUnderWay(d.lblProgress, "01000000001", d.btnCancel, d.btnRun)
                      d.btnRun.PerformClick()
-                     Assert.Equal({"NA", "NA"}, Items(d.lstStatus))
+                     Assert.Equal({"OK", "NA"}, Items(d.lstStatus))
                      d.Close()
 
-                     Dim t = BehindCheck(iCharge.My.MyProject.Forms.frmDialerTra, Numbers)
-                     ClickWhenEnabled(t.btnCancel, t.btnRun)
+                     Dim t = BehindCheck(iCharge.My.MyProject.Forms.frmDialerTra, "01000000003", "01000000004")
+                     t.txtEmony.Text = "3"
+                     CancelUnderWay(t.lblProgress, "01000000003", t.btnCancel, t.btnRun)
                      t.btnRun.PerformClick()
-                     Assert.Equal({"NA", "NA"}, Items(t.lstStatus))
+                     Assert.Equal({"OK", "NA"}, Items(t.lstStatus))
                      t.Close()
 
-                     Dim s = BehindCheck(iCharge.My.MyProject.Forms.frmSendSmsE, Numbers)
+                     Dim s = BehindCheck(iCharge.My.MyProject.Forms.frmSendSmsE, "01000000005", "01000000006")
                      s.txtSMS.Text = "Hi"
-                     ClickWhenEnabled(s.btnCancel, s.btnRun)
+                     CancelUnderWay(s.lblProgress, "01000000005", s.btnCancel, s.btnRun)
                      s.btnRun.PerformClick()
-                     Assert.Equal({"NA", "NA"}, Items(s.lstStatus))
-                     Assert.Empty(Db("icharge").QueryDatabase("SELECT * FROM shahnT").Rows)
-                     ' A number whose request was under way when Cancel came is left unmarked; the next is never tried.
-                     Assert.DoesNotContain(Modem.Sent(), Function(x) x.Contains("01000000002"))
+                     Assert.Equal({"SENT", "NA"}, Items(s.lstStatus))
+                     Assert.Equal({"01000000001", "01000000003"}, Db("icharge").QueryDatabase("SELECT telnum FROM shahnT order by telnum").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray)
+                     Assert.Equal({"{""to"": ""01000000005"", ""text"": ""Hi""}"}, Modem.Sent())
                  End Sub)
         End Using
     End Sub
