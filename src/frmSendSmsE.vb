@@ -168,8 +168,7 @@ EndStep:
         SendFailed = False
         SendSMS(txtSMS.Text.Trim, EE)
         ' A message the modem refused is not counted as sent.
-        If SendFailed Then Exit Sub
-        lblC01.Text = Val(lblC01.Text) + 1
+        If Not SendFailed Then lblC01.Text = Val(lblC01.Text) + 1
         ' Remaining is the total count minus the count sent.
         lblC02.Text = Val(lblCount.Text) - Val(lblC01.Text)
         Application.DoEvents()

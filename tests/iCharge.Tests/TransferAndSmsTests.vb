@@ -147,6 +147,7 @@ Public Class SmsTests
                      f.btnRun.PerformClick()
                      Assert.Equal({"ERROR"}, Items(f.lstStatus))
                      Assert.Equal("0", f.lblC01.Text)
+                     Assert.Equal("1", f.lblC02.Text)
                      Assert.Empty(Modem.Sent())
                  End Sub)
         End Using
