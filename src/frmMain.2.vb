@@ -343,7 +343,7 @@ Check1:
 
         ' An empty cell has a value of Nothing, which & "" turns into "". That ends this sheet's
         ' scan the same way a short value does, with no error left pending for the next sheet.
-        Do Until (xlws.Range(cmbColom.Text & gg.ToString).value & "").ToString.Trim.Length < 9
+        Do Until (xlws.Range(cmbColom.Text & gg.ToString).value & "").Trim.Length < 9
             gg += 1
         Loop
 

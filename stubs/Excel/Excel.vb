@@ -25,8 +25,9 @@ Public Class Workbooks
     Friend ReadOnly Opened As New List(Of Workbook)
 
     Public Function Open(ByVal Filename As String) As Workbook
-        Opened.Add(New Workbook(WorkbookFactory.Create(New MemoryStream(File.ReadAllBytes(Workbook.LocalPath(Filename)))), Me))
-        Return Opened.Last
+        Dim Book As New Workbook(WorkbookFactory.Create(New MemoryStream(File.ReadAllBytes(Workbook.LocalPath(Filename)))), Me)
+        Opened.Add(Book)
+        Return Book
     End Function
 End Class
 
