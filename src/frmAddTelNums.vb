@@ -133,13 +133,11 @@ Public Class frmAddTelNums
     Private Sub GetAllSmsfromDB(ByVal eeDB As String)
         On Error Resume Next
         Dim i As Integer
-        Dim j As Integer
 
         Dim objtmpDataTable As New DataTable("temp")
         objtmpDataTable.Columns.Add("الرقم")
         objtmpDataTable.Columns.Add("الكرتونة")
 
-        j = 0
 
         objDataTabletemp = objData.QueryDatabase("SELECT * FROM numsSaved where  enums =  " & Val(eeDB) & " order by id")
 
@@ -162,13 +160,11 @@ Public Class frmAddTelNums
     Private Sub GetAllSmsfromDBEbag(ByVal eeDB As String)
         On Error Resume Next
         Dim i As Integer
-        Dim j As Integer
 
         Dim objtmpDataTable As New DataTable("temp")
         objtmpDataTable.Columns.Add("الرقم")
         objtmpDataTable.Columns.Add("الكرتونة")
 
-        j = 0
 
         objDataTabletemp = objData.QueryDatabase("SELECT * FROM numsSaved where  ebag =  " & Val(eeDB) & " order by id")
 

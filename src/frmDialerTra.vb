@@ -159,17 +159,10 @@ Public Class frmDialerTra
         lblRemTime.Text = ""
         lblFinTime.Text = ""
         Dim msgReply As String
-        Dim SpeedinTicks As Long
         Dim SpeedInSecs As Long
         Dim SpeedInHours As Long
-        Dim RemNumToCharge As Long
-        Dim RemTimeInTicks As Long
         Dim RemTimeInSecs As Long
-        Dim RemTimeInHours As Long
-        Dim RemTimeInMin As Long
-        Dim RemTimeInRSec As Long
 
-        Dim AllOKFlag As Boolean = False
 
         begainTime = Now.Ticks
         Do Until I > lstNumbers.Items.Count - 1
@@ -274,7 +267,6 @@ EndofAll:
         Dim OutCommand As String
         Dim INCommand As String
         Dim i2 As Integer
-        Dim msgReply As String
         Dim NumToCh, EmonyB2 As String
 
 
@@ -576,7 +568,6 @@ L1:
     Private Sub btnRun_Click(sender As Object, e As EventArgs) Handles btnRun.Click
         On Error Resume Next
         Dim EEWord As Integer
-        Dim sss2 As String
 
         If Val(lblCount.Text) <= 0 Then Exit Sub
         ' A connection is attempted here only when not connected and no port has been found yet.
@@ -695,7 +686,6 @@ EndEndp:
         Dim pos As Integer
         Dim OutCommand As String
         Dim MRequesterMsg As String
-        Dim NumToCh, EmonyB2 As String
         Dim CurentBalance As Double
 
         If lblConnect.Text <> "Connected" Then

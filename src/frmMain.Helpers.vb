@@ -159,16 +159,8 @@ Partial Public Class frmMain
         Dim xlbk As Object
         Dim xlws As Object
 
-        Dim n As Double = 0
-        Dim lastRow As Double = 0
 
         Dim gg As Long = 1
-        Dim ee As Double = 0
-        Dim Test123 As Double = 0
-        Dim tempval As Double = 0
-        Dim temp12 As Double = 0
-        Dim temp1 As Double = 0
-        Dim temp2 As Double = 0
 
         Dim ii As Integer = 0
 
@@ -310,8 +302,6 @@ hh:
         Dim xlbk As Object
         Dim xlws As Object
 
-        Dim n As Double = 0
-        Dim lastRow As Double = 0
 
         Dim gg As Long = 1
         Dim ee As Double = 1

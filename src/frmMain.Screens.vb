@@ -76,10 +76,9 @@ Partial Public Class frmMain
         On Error GoTo L0
         Dim filename As String = ""
         Dim xlapp, xlbook, xlsheet As Object
-        Dim ad, s, h As Double
+        Dim ad, s As Double
         Dim FileToOpen As String
         s = 0
-        h = 0
         ' Numbers start at row 3 because A1 holds the export time; with 4 numbers they fill A3 to
         ' A6.
         ad = 3

@@ -79,14 +79,12 @@ Public Class frmSendSmsE
         lblRemTime.Text = ""
         lblFinTime.Text = ""
 
-        Dim ellt As Long
         Dim Ssp As Long
         Dim rtime As Long
-        Dim ficharg As Boolean = False
 
         If Not SP1.IsOpen Then SP1.Open()
         ' Pending input is drained so that later ReadExisting calls see only new replies.
-        Dim jh As String = SP1.ReadExisting
+        SP1.ReadExisting()
         Dim RX As String
 
         ' The modem must be in PDU mode before SendPDU writes hex PDUs. cLEARaLLSMS leaves it in
@@ -278,7 +276,6 @@ EndStep:
 
         ' ======= Get the PDU codes of the current SMS...
 
-        Dim i As Integer
 
         Dim PDUCodes As String()
 
