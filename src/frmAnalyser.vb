@@ -376,7 +376,7 @@ L0:
         End If
     End Sub
 
-    Private Sub lstSate_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstStatus.SelectedIndexChanged
+    Private Sub lstStatus_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstStatus.SelectedIndexChanged
         If lstStatus.SelectedIndex >= 0 Then
             lstNumbers.SelectedIndex = lstStatus.SelectedIndex
         End If

@@ -633,7 +633,7 @@ EndEndp:
         lstStatus.SelectedIndex = lstNumbers.SelectedIndex
     End Sub
 
-    Private Sub lstSate_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstStatus.SelectedIndexChanged
+    Private Sub lstStatus_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstStatus.SelectedIndexChanged
         On Error Resume Next
         If lstStatus.SelectedIndex < 0 Then Exit Sub
         lstNumbers.SelectedIndex = lstStatus.SelectedIndex

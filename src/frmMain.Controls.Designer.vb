@@ -46,7 +46,6 @@ Partial Class frmMain
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents lblCount As System.Windows.Forms.Label
-    Friend WithEvents okGoButton As System.Windows.Forms.Button
     Friend WithEvents lblInfo As System.Windows.Forms.Label
     Friend WithEvents btnDelOne As System.Windows.Forms.Button
     Friend WithEvents btnClear As System.Windows.Forms.Button
@@ -56,7 +55,6 @@ Partial Class frmMain
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents BDate4 As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label15 As System.Windows.Forms.Label
-    Friend WithEvents imeiLabel As System.Windows.Forms.Label
     Friend WithEvents rdNotTested0 As System.Windows.Forms.RadioButton
     Friend WithEvents rdActive0 As System.Windows.Forms.RadioButton
     Friend WithEvents rdActive01 As System.Windows.Forms.RadioButton

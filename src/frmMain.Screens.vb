@@ -60,7 +60,7 @@ Partial Public Class frmMain
         Call getPassFromCode(lblImEi.Text)
     End Sub
 
-    Private Sub btnNgm_Click(sender As Object, e As EventArgs) Handles btnTornetra.Click
+    Private Sub btnTornetra_Click(sender As Object, e As EventArgs) Handles btnTornetra.Click
         ' As for the transfer screen, a modem code of 5 characters or fewer is treated as not set.
         If lblImEi.Text.Length <= 5 Then
             MsgBox("ادخل الكود الخاص بالمودم فى الاعدادات واعد تشغيل البرنامج", MsgBoxStyle.Critical, "نجم المبيعات")

@@ -476,7 +476,7 @@ EndStep:
         lstStatus.SelectedIndex = lstNumbers.SelectedIndex
     End Sub
 
-    Private Sub lstSate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstStatus.SelectedIndexChanged
+    Private Sub lstStatus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstStatus.SelectedIndexChanged
         If lstStatus.SelectedIndex < 0 Then Exit Sub
 
         lstNumbers.SelectedIndex = lstStatus.SelectedIndex
@@ -488,7 +488,7 @@ EndStep:
 
     End Sub
 
-    Private Sub frmDialer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSendSmsE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         TryToConnect()
 
