@@ -230,8 +230,7 @@ Public Class frmAddTelNums
         On Error Resume Next
         Dim resp As Integer
         resp = MsgBox("هل  تريد حذف رقم حركة ادخال الخطوط رقم" & txtEnumSH.Text & vbCrLf & " وعددهم " & lblCount.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "نجم المبيعات")
-        ' 7 is MsgBoxResult.No.
-        If resp = 7 Then Exit Sub
+        If resp = MsgBoxResult.No Then Exit Sub
         objData.DatabaseCommand("Delete From numsSaved WHERE enums = " & Val(txtEnumSH.Text))
         MsgBox("تم حذف رقم حركة ادخال الخطوط رقم" & txtEnumSH.Text & vbCrLf & " وعددهم " & lblCount.Text, MsgBoxStyle.Information)
 
@@ -242,7 +241,7 @@ Public Class frmAddTelNums
         On Error Resume Next
         Dim resp As Integer
         resp = MsgBox("هل  تريد حذف الكرتونة رقم" & txtEbag.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "نجم المبيعات")
-        If resp = 7 Then Exit Sub
+        If resp = MsgBoxResult.No Then Exit Sub
         ' Only ebag is matched, so this carton is deleted from every batch. The grid then reloads
         ' the current batch, not the carton.
         objData.DatabaseCommand("Delete From numsSaved WHERE ebag = " & Val(txtEbag.Text))
@@ -293,7 +292,7 @@ Public Class frmAddTelNums
 
         Dim resp As Integer
         resp = MsgBox("هل  تريد حذف الرقم" & lblTelNum.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "نجم المبيعات")
-        If resp = 7 Then Exit Sub
+        If resp = MsgBoxResult.No Then Exit Sub
         ' Removes every row holding this number, whatever its batch or carton.
         objData.DatabaseCommand("Delete From numsSaved WHERE telnum = '" & Replace(lblTelNum.Text, "'", "''") & "'")
         MsgBox("تم حذف الرقم" & lblTelNum.Text, MsgBoxStyle.Information)
@@ -306,7 +305,7 @@ Public Class frmAddTelNums
         Dim i As Integer = 0
         Dim resp As Integer
         resp = MsgBox("هل تريد اضافة الخطوط المحددة بالشاشة الرئيسية الى النظام", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "نجم المبيعات")
-        If resp = 7 Then Exit Sub
+        If resp = MsgBoxResult.No Then Exit Sub
         AutoFlag = True
         btnADDAuto.Enabled = False
         Do While i < frmMain.lstNumbers.Items.Count
@@ -329,11 +328,11 @@ Public Class frmAddTelNums
         If dataViewGrid.SelectedRows.Count = 0 Then
 
             resp = MsgBox("هل تريد اضافة كل الخطوط إلى الشاشة الرئيسية", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "نجم المبيعات")
-            If resp = 7 Then Exit Sub
+            If resp = MsgBoxResult.No Then Exit Sub
             dataViewGrid.SelectAll()
         Else
             resp = MsgBox("هل تريد اضافة الخطوط المحددة إلى الشاشة الرئيسية", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "نجم المبيعات")
-            If resp = 7 Then Exit Sub
+            If resp = MsgBoxResult.No Then Exit Sub
         End If
         AutoFlag = True
         btnAddTolst.Enabled = False

@@ -457,14 +457,14 @@ L1:
         End If
         ' AT+CFUN=1,1 restarts the modem; the loop waits about 10.5 seconds for it before sending
         ' further commands.
-        ModemPort.WriteLine("AT+CFUN=1,1" & Chr(13))
+        ModemPort.WriteLine("AT+CFUN=1,1" & vbCr)
         For I = 0 To 20
             Application.DoEvents()
             Thread.Sleep(500)
         Next
-        ModemPort.WriteLine("AT^SYSCFG=14,0,3FFFFFFF,1,2" & Chr(13))
+        ModemPort.WriteLine("AT^SYSCFG=14,0,3FFFFFFF,1,2" & vbCr)
         Thread.Sleep(300)
-        ModemPort.WriteLine("AT+CIMI" & Chr(13))
+        ModemPort.WriteLine("AT+CIMI" & vbCr)
         lblConnect.Text = "Connected"
         Application.DoEvents()
         Thread.Sleep(300)
@@ -472,9 +472,9 @@ L1:
         Application.DoEvents()
         Thread.Sleep(300)
         INCommand = ModemPort.ReadExisting
-        ModemPort.WriteLine("AT+CLIP=1" & Chr(13))
+        ModemPort.WriteLine("AT+CLIP=1" & vbCr)
         Thread.Sleep(300)
-        ModemPort.WriteLine("ATE1" & Chr(13))
+        ModemPort.WriteLine("ATE1" & vbCr)
         Thread.Sleep(300)
     End Sub
 
@@ -501,7 +501,7 @@ L1:
                 ' once per load.
                 If CurSignal >= 1 And CurSignal < 5 And Apply2G = False Then
                     Apply2G = True
-                    ModemPort.WriteLine("AT^SYSCFG=13,1,3FFFFFFF,2,4" & Chr(13))
+                    ModemPort.WriteLine("AT^SYSCFG=13,1,3FFFFFFF,2,4" & vbCr)
                     Thread.Sleep(300)
                 End If
                 If CurSignal >= 1 And CurSignal < 14 Then
@@ -543,7 +543,7 @@ L1:
                 End If
                 If CurSignal >= 1 And CurSignal < 5 And Apply2G = False Then
                     Apply2G = True
-                    ModemPort.WriteLine("AT^SYSCFG=13,1,3FFFFFFF,2,4" & Chr(13))
+                    ModemPort.WriteLine("AT^SYSCFG=13,1,3FFFFFFF,2,4" & vbCr)
                     Thread.Sleep(300)
                 End If
                 If CurSignal >= 1 And CurSignal < 14 Then
@@ -567,7 +567,7 @@ L1:
 
     Private Sub btnRun_Click(sender As Object, e As EventArgs) Handles btnRun.Click
         On Error Resume Next
-        Dim EEWord As Integer
+        Dim Answer As Integer
 
         If Val(lblCount.Text) <= 0 Then Exit Sub
         ' A connection is attempted here only when not connected and no port has been found yet.
@@ -583,8 +583,8 @@ L1:
         CancelFlag = False
         If lstNumbers.Items.Count > 0 Then ClearlstStatus()
         If CancelFlag = True Then GoTo EndEndp
-        EEWord = MsgBox("هل تريد تحويل رصيد الى الخطوط المحددة", vbOKCancel Or vbQuestion, "نجم المبيعات")
-        If EEWord = vbCancel Then
+        Answer = MsgBox("هل تريد تحويل رصيد الى الخطوط المحددة", vbOKCancel Or vbQuestion, "نجم المبيعات")
+        If Answer = vbCancel Then
             btnCkBalance.Enabled = True
             btnRun.Enabled = True
             Exit Sub
@@ -698,11 +698,11 @@ EndEndp:
         btnCkBalance.Enabled = False
         ' Text mode, new-message indication and SIM storage are set before the balance query; the
         ' responses are read and discarded.
-        ModemPort.WriteLine("AT+CMGF=1" & Chr(13))
+        ModemPort.WriteLine("AT+CMGF=1" & vbCr)
         Thread.Sleep(100)
-        ModemPort.WriteLine("AT+CNMI=1,1,0,0,0" & Chr(13))
+        ModemPort.WriteLine("AT+CNMI=1,1,0,0,0" & vbCr)
         Thread.Sleep(100)
-        ModemPort.WriteLine("AT+CPMS=""SM""" & Chr(13))
+        ModemPort.WriteLine("AT+CPMS=""SM""" & vbCr)
         Thread.Sleep(150)
         INCommand = ModemPort.ReadExisting
         Application.DoEvents()
@@ -772,7 +772,7 @@ EndEndp:
             SetSignalStrenth(INCommand)
             GoTo EndFinTimer1
         End If
-        ModemPort.WriteLine("AT+CSQ" & Chr(13))
+        ModemPort.WriteLine("AT+CSQ" & vbCr)
 
         Thread.Sleep(100)
         INCommand = ModemPort.ReadExisting
@@ -808,9 +808,9 @@ EndFinTimer1:
 
     Private Sub btnDelOK_Click(sender As Object, e As EventArgs) Handles btnDelOK.Click
         On Error Resume Next
-        Dim answerx As Integer
-        answerx = MsgBox("هل تريد حذف كل الخطوط التى تم الارسال لها بنجاح", vbYesNo Or vbQuestion, "نجم المبيعات")
-        If answerx = vbNo Then Exit Sub
+        Dim Answer As Integer
+        Answer = MsgBox("هل تريد حذف كل الخطوط التى تم الارسال لها بنجاح", vbYesNo Or vbQuestion, "نجم المبيعات")
+        If Answer = vbNo Then Exit Sub
         ClearNumbersSentB4()
     End Sub
 End Class

@@ -61,19 +61,19 @@ Partial Public Class frmMain
 
         If objDataTabletemp.Rows.Count > 0 Then
 
-            Dim iii As String = ""
+            Dim Prompt As String = ""
 
-            iii = iii & "الرقم تم شحنة من قبل بمبلغ " & vbNewLine & objDataTabletemp.Rows(0).Item("emony") & " جنية " & vbNewLine
-            iii = iii & "بتاريخ " & vbNewLine & objDataTabletemp.Rows(0).Item("edate") & vbNewLine
-            iii = iii & "برقم امر شحن " & vbNewLine & objDataTabletemp.Rows(0).Item("f1") & vbNewLine
-            iii = iii & "فى وقت " & vbNewLine & objDataTabletemp.Rows(0).Item("etime") & vbNewLine
+            Prompt = Prompt & "الرقم تم شحنة من قبل بمبلغ " & vbNewLine & objDataTabletemp.Rows(0).Item("emony") & " جنية " & vbNewLine
+            Prompt = Prompt & "بتاريخ " & vbNewLine & objDataTabletemp.Rows(0).Item("edate") & vbNewLine
+            Prompt = Prompt & "برقم امر شحن " & vbNewLine & objDataTabletemp.Rows(0).Item("f1") & vbNewLine
+            Prompt = Prompt & "فى وقت " & vbNewLine & objDataTabletemp.Rows(0).Item("etime") & vbNewLine
 
-            iii = iii & "هل تريدادخال الرقم بالفعل"
+            Prompt = Prompt & "هل تريدادخال الرقم بالفعل"
 
-            Dim eer As Integer = MsgBox(iii, vbYesNo + vbCritical, "نجم المبيعات")
+            Dim Answer As Integer = MsgBox(Prompt, vbYesNo + vbCritical, "نجم المبيعات")
 
-            ' 6 is vbYes: the user confirms the number should be added despite the earlier top-up.
-            If eer = 6 Then
+            ' Yes confirms that the number is added despite the earlier top-up.
+            If Answer = vbYes Then
                 Return False
             Else
                 Return True

@@ -437,8 +437,8 @@ L1:
 
 ReThis:
 
-        Dim meg As Integer = MsgBox("هل تريد ارسال الرسالة الى الخطوط المحددة", MsgBoxStyle.OkCancel + MsgBoxStyle.Question, "نجم المبيعات")
-        If meg = MsgBoxResult.Cancel Then
+        Dim Answer As Integer = MsgBox("هل تريد ارسال الرسالة الى الخطوط المحددة", MsgBoxStyle.OkCancel + MsgBoxStyle.Question, "نجم المبيعات")
+        If Answer = MsgBoxResult.Cancel Then
             btnRun.Enabled = True
             Exit Sub
         End If
