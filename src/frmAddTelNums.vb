@@ -9,19 +9,19 @@ Public Class frmAddTelNums
         objData = New CData(Application.StartupPath & "\data\svalues.ngm")
     End Sub
 
-    Private Sub AddBoxToLst(ByVal EER As String)
+    Private Sub AddBoxToLst(ByVal TelNum As String)
         On Error Resume Next
-        Dim K As Integer = 0
-        If EER.Trim.Length <> 11 Then
+        Dim Index As Integer = 0
+        If TelNum.Trim.Length <> 11 Then
             Exit Sub
         End If
         ' FindString is a case-insensitive prefix match that returns -1 when nothing matches, so
         ' any list entry beginning with these characters counts as already present.
-        K = frmMain.lstNumbers.FindString(EER)
-        If K >= 0 Then
+        Index = frmMain.lstNumbers.FindString(TelNum)
+        If Index >= 0 Then
 
         Else
-            frmMain.lstNumbers.Items.Add(EER)
+            frmMain.lstNumbers.Items.Add(TelNum)
 
 
         End If
@@ -36,9 +36,9 @@ Public Class frmAddTelNums
     Private Function GetNextenums() As Integer
         On Error Resume Next
         objDataTabletemp = objData.QueryDatabase("SELECT distinct enums FROM numsSaved order by enums")
-        Dim tmpn = objDataTabletemp.Rows.Count - 1
-        If tmpn >= 0 Then
-            Return Val(objDataTabletemp.Rows(tmpn)("enums")) + 1
+        Dim LastRow = objDataTabletemp.Rows.Count - 1
+        If LastRow >= 0 Then
+            Return Val(objDataTabletemp.Rows(LastRow)("enums")) + 1
 
         Else
             Return 1
@@ -53,9 +53,9 @@ Public Class frmAddTelNums
     Private Function GetNexteBag() As Integer
         On Error Resume Next
         objDataTabletemp = objData.QueryDatabase("SELECT distinct ebag FROM numsSaved order by ebag")
-        Dim tmpn = objDataTabletemp.Rows.Count - 1
-        If tmpn >= 0 Then
-            Return Val(objDataTabletemp.Rows(tmpn)("ebag")) + 1
+        Dim LastRow = objDataTabletemp.Rows.Count - 1
+        If LastRow >= 0 Then
+            Return Val(objDataTabletemp.Rows(LastRow)("ebag")) + 1
 
         Else
             Return 1
@@ -101,13 +101,13 @@ Public Class frmAddTelNums
         End If
         AddTelNum(txtDail.Text.Trim)
         If btnADDAuto.Enabled Then
-            GetAllSmsfromDB(Val(txtEnumSH.Text))
+            GetAllNumsfromDB(Val(txtEnumSH.Text))
         Else
             lblCount.Text = Val(lblCount.Text) + 1
         End If
         txtDail.BackColor = Color.PaleGreen
         ' Carton rollover uses lblCount, which holds the batch count. In manual mode it was just
-        ' refreshed by GetAllSmsfromDB; in auto mode it was just raised by one. With 100 per
+        ' refreshed by GetAllNumsfromDB; in auto mode it was just raised by one. With 100 per
         ' carton, the save that brings the count to 100 moves txtEbag to the next carton. A blank
         ' or zero capacity turns rollover off.
         If Val(txtEbagC.Text) > 0 Then
@@ -130,7 +130,7 @@ Public Class frmAddTelNums
         Return False
     End Function
 
-    Private Sub GetAllSmsfromDB(ByVal eeDB As String)
+    Private Sub GetAllNumsfromDB(ByVal Batch As String)
         On Error Resume Next
         Dim i As Integer
 
@@ -139,7 +139,7 @@ Public Class frmAddTelNums
         objtmpDataTable.Columns.Add("الكرتونة")
 
 
-        objDataTabletemp = objData.QueryDatabase("SELECT * FROM numsSaved where  enums =  " & Val(eeDB) & " order by id")
+        objDataTabletemp = objData.QueryDatabase("SELECT * FROM numsSaved where  enums =  " & Val(Batch) & " order by id")
 
         If objDataTabletemp.Rows.Count > 0 Then
             For i = 0 To objDataTabletemp.Rows.Count - 1
@@ -157,7 +157,7 @@ Public Class frmAddTelNums
         dataViewGrid.Columns(1).Width = 80
     End Sub
 
-    Private Sub GetAllSmsfromDBEbag(ByVal eeDB As String)
+    Private Sub GetAllNumsfromDBEbag(ByVal Carton As String)
         On Error Resume Next
         Dim i As Integer
 
@@ -166,7 +166,7 @@ Public Class frmAddTelNums
         objtmpDataTable.Columns.Add("الكرتونة")
 
 
-        objDataTabletemp = objData.QueryDatabase("SELECT * FROM numsSaved where  ebag =  " & Val(eeDB) & " order by id")
+        objDataTabletemp = objData.QueryDatabase("SELECT * FROM numsSaved where  ebag =  " & Val(Carton) & " order by id")
 
         If objDataTabletemp.Rows.Count > 0 Then
             For i = 0 To objDataTabletemp.Rows.Count - 1
@@ -218,7 +218,7 @@ Public Class frmAddTelNums
     Private Sub btnNewnums_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewnums.Click
         On Error Resume Next
         txtEnumSH.Text = GetNextenums()
-        GetAllSmsfromDB(txtEnumSH.Text)
+        GetAllNumsfromDB(txtEnumSH.Text)
       
     End Sub
 
@@ -234,7 +234,7 @@ Public Class frmAddTelNums
         objData.DatabaseCommand("Delete From numsSaved WHERE enums = " & Val(txtEnumSH.Text))
         MsgBox("تم حذف رقم حركة ادخال الخطوط رقم" & txtEnumSH.Text & vbCrLf & " وعددهم " & lblCount.Text, MsgBoxStyle.Information)
 
-        Call GetAllSmsfromDB(txtEnumSH.Text)
+        Call GetAllNumsfromDB(txtEnumSH.Text)
     End Sub
 
     Private Sub btndelEbag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btndelEbag.Click
@@ -246,14 +246,14 @@ Public Class frmAddTelNums
         ' the current batch, not the carton.
         objData.DatabaseCommand("Delete From numsSaved WHERE ebag = " & Val(txtEbag.Text))
         MsgBox("تم حذف الفاصل رقم" & txtEbag.Text, MsgBoxStyle.Information)
-        Call GetAllSmsfromDB(txtEnumSH.Text)
+        Call GetAllNumsfromDB(txtEnumSH.Text)
     End Sub
 
     Private Sub txtEnumSH_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtEnumSH.KeyPress
         On Error Resume Next
         If Asc(e.KeyChar) = 13 Then
             If Val(txtEnumSH.Text) > 0 Then
-                Call GetAllSmsfromDB(txtEnumSH.Text)
+                Call GetAllNumsfromDB(txtEnumSH.Text)
 
             End If
         End If
@@ -268,7 +268,7 @@ Public Class frmAddTelNums
         On Error Resume Next
         If Asc(e.KeyChar) = 13 Then
             If Val(txtEbag.Text) > 0 Then
-                Call GetAllSmsfromDBEbag(txtEbag.Text)
+                Call GetAllNumsfromDBEbag(txtEbag.Text)
 
             End If
         End If
@@ -296,7 +296,7 @@ Public Class frmAddTelNums
         ' Removes every row holding this number, whatever its batch or carton.
         objData.DatabaseCommand("Delete From numsSaved WHERE telnum = '" & Replace(lblTelNum.Text, "'", "''") & "'")
         MsgBox("تم حذف الرقم" & lblTelNum.Text, MsgBoxStyle.Information)
-        GetAllSmsfromDB(txtEnumSH.Text)
+        GetAllNumsfromDB(txtEnumSH.Text)
         lblTelNum.Text = ""
     End Sub
 
@@ -314,7 +314,7 @@ Public Class frmAddTelNums
             i = i + 1
             Application.DoEvents()
         Loop
-        Call GetAllSmsfromDB(Val(txtEnumSH.Text))
+        Call GetAllNumsfromDB(Val(txtEnumSH.Text))
         MsgBox("تم اضافة الارقام بنجاح", MsgBoxStyle.Information, "نجم المبيعات")
         AutoFlag = False
         btnADDAuto.Enabled = True

@@ -9,7 +9,6 @@ Public Class frmAnalyser
     Dim objData As CData
     Dim objData2 As CData
     Dim objDatatrades As CData
-#Region "Pansers and cars function&sub"
 #Region "Export"
     'Save File Dialog
     Private Function OpensaveAs(ByVal tempFilename As String) As String
@@ -55,7 +54,6 @@ Public Class frmAnalyser
 
     End Sub
 #End Region
-#End Region
 #Region "payment function&sub"
     Private Sub Reset()
 
@@ -85,17 +83,17 @@ Public Class frmAnalyser
         End If
     End Function
     'this sub to add all telephone number of specified bill or date
-    Private Sub AddAllTOlst(ByVal eeDB As String, ByVal eflage As Integer)
+    Private Sub AddAllTOlst(ByVal SearchValue As String, ByVal SearchBy As Integer)
         On Error Resume Next
         lstNumbers.Items.Clear()
         lstStatus.Items.Clear()
-        If eflage = 0 Then
+        If SearchBy = 0 Then
             ' Val makes the order number numeric, so text like "12a" becomes 12 and needs no
             ' quoting.
-            objDataTabletemp = objData.QueryDatabase("SELECT distinct telnum FROM shahnT where  Enum =  " & Val(eeDB) & "" & "")
+            objDataTabletemp = objData.QueryDatabase("SELECT distinct telnum FROM shahnT where  Enum =  " & Val(SearchValue))
         Else
-            If eflage = 2 Then
-                objDataTabletemp = objData.QueryDatabase("SELECT distinct telnum FROM shahnT where  ckdate = #" & BDate.Value.Date & "# " & "")
+            If SearchBy = 2 Then
+                objDataTabletemp = objData.QueryDatabase("SELECT distinct telnum FROM shahnT where  ckdate = #" & BDate.Value.Date & "# ")
             End If
         End If
 
@@ -111,42 +109,42 @@ Public Class frmAnalyser
         End If
     End Sub
     'this sub to delete every number has been SMS charged by msg.dailog
-    Private Sub DelFromLst(ByVal EER As String)
+    Private Sub DelFromLst(ByVal TelNum As String)
         On Error Resume Next
-        Dim I As Integer = 0
-        I = Me.lstNumbers.FindString(EER)
-        If I = -1 Then
+        Dim Index As Integer = 0
+        Index = Me.lstNumbers.FindString(TelNum)
+        If Index = -1 Then
         Else
-            lstNumbers.Items.RemoveAt(I)
+            lstNumbers.Items.RemoveAt(Index)
             ' Its status row goes too, so the two lists stay paired by index.
-            lstStatus.Items.RemoveAt(I)
+            lstStatus.Items.RemoveAt(Index)
 
         End If
 
         Me.lblCount.Text = lstNumbers.Items.Count
     End Sub
     'this sub to Get all SMS charges of specified bill or date
-    Private Sub GetAllSmsfromDB(ByVal eeDB As String, ByVal eflage As Integer)
+    Private Sub GetAllSmsfromDB(ByVal SearchValue As String, ByVal SearchBy As Integer)
         On Error Resume Next
-        Dim objDtemp As DataTable = New DataTable("temp")
-        objDtemp.Columns.Add("الرقم")
-        objDtemp.Columns.Add("التاريخ", GetType(Date))
+        Dim GridTable As DataTable = New DataTable("temp")
+        GridTable.Columns.Add("الرقم")
+        GridTable.Columns.Add("التاريخ", GetType(Date))
 
-        objDtemp.Columns.Add("المبلغ")
-        objDtemp.Columns.Add("الرصيد")
-        objDtemp.Columns.Add("نص الرسالة")
-        objDtemp.Columns.Add("رقم امر الشحن")
-        objDtemp.Columns.Add("وقت الرسالة")
-        objDtemp.Columns.Add("مسلسل")
+        GridTable.Columns.Add("المبلغ")
+        GridTable.Columns.Add("الرصيد")
+        GridTable.Columns.Add("نص الرسالة")
+        GridTable.Columns.Add("رقم امر الشحن")
+        GridTable.Columns.Add("وقت الرسالة")
+        GridTable.Columns.Add("مسلسل")
 
-        Dim xidn As Integer = 0
-        If eflage = 0 Then
-            objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnSms where  f1 =  " & Val(eeDB) & "   order by id")
+        Dim Serial As Integer = 0
+        If SearchBy = 0 Then
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnSms where  f1 =  " & Val(SearchValue) & "   order by id")
         Else
-            If eflage = 1 Then
-                objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnSms where  telnum =  '" & Replace(eeDB, "'", "''") & "'   order by id")
+            If SearchBy = 1 Then
+                objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnSms where  telnum =  '" & Replace(SearchValue, "'", "''") & "'   order by id")
             Else
-                If eflage = 2 Then
+                If SearchBy = 2 Then
                     objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnSms where  edate = #" & BDate.Value.Date & "#  order by id")
 
                 End If
@@ -157,7 +155,7 @@ Public Class frmAnalyser
         'Handles data read from DB Table 
         If (objDataTabletemp.Rows.Count > 0) Then
             For x1 = 0 To objDataTabletemp.Rows.Count - 1
-                Dim dr As DataRow = objDtemp.NewRow
+                Dim dr As DataRow = GridTable.NewRow
                 dr(0) = objDataTabletemp.Rows(x1).Item("telnum")
                 ' Formatting drops the time part, and the text is parsed back into the Date
                 ' column.
@@ -168,10 +166,10 @@ Public Class frmAnalyser
                 dr(5) = objDataTabletemp.Rows(x1).Item("f1")
                 dr(6) = objDataTabletemp.Rows(x1).Item("etime")
 
-                xidn = xidn + 1
+                Serial = Serial + 1
                 ' The serial restarts at 1 on every search and follows the id order of the query.
-                dr(7) = xidn
-                objDtemp.Rows.Add(dr)
+                dr(7) = Serial
+                GridTable.Rows.Add(dr)
                 dr = Nothing
 
 
@@ -185,7 +183,7 @@ Public Class frmAnalyser
         ' numbers still without one.
         lblC01.Text = objDataTabletemp.Rows.Count
         lblCount.Text = lstNumbers.Items.Count
-        dataViewGrid.DataSource = objDtemp
+        dataViewGrid.DataSource = GridTable
         ' Widths are set by column index, so they must follow the order the columns are added
         ' above.
         dataViewGrid.Columns(0).Width = 100
@@ -287,8 +285,8 @@ Public Class frmAnalyser
         Dim xlApp As Object
         Dim xlWorkBook As Object
         Dim WorkSheet1 As Object
-        Dim ser2 As Double = 0
-        Dim I As Double = 1
+        Dim Index As Double = 0
+        Dim Row As Double = 1
 
         If Not lstNumbers.Items.Count > 0 Then
             MsgBox("لا توجد ارقام للتصدير", MsgBoxStyle.Critical, "نجم المبيعات")
@@ -313,10 +311,10 @@ Public Class frmAnalyser
         xlApp.DisplayAlerts = False
         WorkSheet1 = xlWorkBook.Worksheets("Sheet1")
 
-        For ser2 = 0 To lstNumbers.Items.Count - 1
+        For Index = 0 To lstNumbers.Items.Count - 1
             ' Numbers go down column A from row 1 of the template's Sheet1, in list order.
-            WorkSheet1.Range("A" & I.ToString).Value = lstNumbers.Items.Item(ser2)
-            I += 1
+            WorkSheet1.Range("A" & Row.ToString).Value = lstNumbers.Items.Item(Index)
+            Row += 1
         Next
 
         ' SaveAs writes the chosen file, leaving the template under reports unchanged.
@@ -332,7 +330,7 @@ Public Class frmAnalyser
 
         Me.Cursor = Cursors.Default
 
-        If I > 1 Then
+        If Row > 1 Then
             MsgBox("تم تصدير جميع الخطوط بنجاح", MsgBoxStyle.Information, "نجم المبيعات")
         End If
         Exit Sub

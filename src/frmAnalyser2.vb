@@ -10,7 +10,7 @@ Public Class frmAnalyser2
         ' If opening fails, objData keeps its previous value, which is Nothing on first load.
         objData = New CData(Application.StartupPath & "\data\icharge.ngm")
     End Sub
-    Private Sub AddAllTOlst(ByVal eeDB As String, ByVal eflage As Integer)
+    Private Sub AddAllTOlst(ByVal SearchValue As String, ByVal SearchBy As Integer)
         On Error Resume Next
         lstNumbers.Items.Clear()
         ' The list is always filled from shahnums for the picked date, whatever arguments are
@@ -24,18 +24,18 @@ Public Class frmAnalyser2
         End If
     End Sub
 
-    Private Sub DelFromLst(ByVal EER As String)
+    Private Sub DelFromLst(ByVal TelNum As String)
         On Error Resume Next
-        Dim sIndex As Integer = 0
+        Dim Index As Integer = 0
         ' FindString matches by prefix and ignores case, so this removes the first sorted entry
-        ' that starts with EER. A number with no entry leaves the list unchanged.
-        sIndex = lstNumbers.FindString(EER)
+        ' that starts with TelNum. A number with no entry leaves the list unchanged.
+        Index = lstNumbers.FindString(TelNum)
 
-        If sIndex < 0 Then
+        If Index < 0 Then
 
         Else
 
-            lstNumbers.Items.RemoveAt(sIndex)
+            lstNumbers.Items.RemoveAt(Index)
         End If
         lblCount.Text = lstNumbers.Items.Count
 
@@ -44,44 +44,44 @@ Public Class frmAnalyser2
 
 
     ''' <summary>
-    ''' As in GetAllSmsfromDBEER, an error in one row does not stop the grid, the total and the list
+    ''' As in GetAllChargesfromDB, an error in one row does not stop the grid, the total and the list
     ''' from being brought up to date.
     ''' </summary>
-    Private Sub GetAllSmsfromDB(ByVal eeDB As String, ByVal eflage As Integer)
+    Private Sub GetAllSmsfromDB(ByVal SearchValue As String, ByVal SearchBy As Integer)
         On Error Resume Next
-        Dim dtcash As New DataTable("temp")
-        dtcash.Columns.Add("الرقم")
-        dtcash.Columns.Add("التاريخ", GetType(DateTime))
-        dtcash.Columns.Add("المبلغ")
-        dtcash.Columns.Add("الرصيد")
-        dtcash.Columns.Add("نص الرسالة")
-        dtcash.Columns.Add("وقت الرسالة")
-        dtcash.Columns.Add("مسلسل")
-        Dim S1 As Integer = 0
-        If eflage = 1 Then
+        Dim GridTable As New DataTable("temp")
+        GridTable.Columns.Add("الرقم")
+        GridTable.Columns.Add("التاريخ", GetType(DateTime))
+        GridTable.Columns.Add("المبلغ")
+        GridTable.Columns.Add("الرصيد")
+        GridTable.Columns.Add("نص الرسالة")
+        GridTable.Columns.Add("وقت الرسالة")
+        GridTable.Columns.Add("مسلسل")
+        Dim Serial As Integer = 0
+        If SearchBy = 1 Then
             ' Only flags 1 and 2 run a query; any other value reuses the table from the previous
             ' query.
-            objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnumsms where  telnum =  '" & eeDB.Replace("'", "''") & "'   order by id")
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnumsms where  telnum =  '" & SearchValue.Replace("'", "''") & "'   order by id")
 
-        ElseIf eflage = 2 Then
+        ElseIf SearchBy = 2 Then
             objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnumsms where  edate = #" & BDate.Value.Date & "#  order by id")
         End If
         If objDataTabletemp.Rows.Count > 0 Then
             For I = 0 To objDataTabletemp.Rows().Count - 1
-                Dim r2 As DataRow = dtcash.NewRow
-                r2.Item(0) = objDataTabletemp.Rows(I).Item("telnum")
-                r2.Item(1) = Format(objDataTabletemp.Rows(I).Item("edate"), "yyyy/MM/dd")
-                r2.Item(2) = Val(objDataTabletemp.Rows(I).Item("emony"))
-                r2.Item(3) = Val(objDataTabletemp.Rows(I).Item("balance"))
-                r2.Item(4) = objDataTabletemp.Rows(I).Item("smstxt")
-                r2.Item(5) = objDataTabletemp.Rows(I).Item("etime")
-                S1 = S1 + 1
-                r2.Item(6) = S1
+                Dim dr As DataRow = GridTable.NewRow
+                dr.Item(0) = objDataTabletemp.Rows(I).Item("telnum")
+                dr.Item(1) = Format(objDataTabletemp.Rows(I).Item("edate"), "yyyy/MM/dd")
+                dr.Item(2) = Val(objDataTabletemp.Rows(I).Item("emony"))
+                dr.Item(3) = Val(objDataTabletemp.Rows(I).Item("balance"))
+                dr.Item(4) = objDataTabletemp.Rows(I).Item("smstxt")
+                dr.Item(5) = objDataTabletemp.Rows(I).Item("etime")
+                Serial = Serial + 1
+                dr.Item(6) = Serial
                 ' Same running total as the attempts view; the caller resets the label before each
                 ' search.
                 lblTotalMony.Text = Val(lblTotalMony.Text) + Val(objDataTabletemp.Rows(I).Item("emony"))
-                dtcash.Rows.Add(r2)
-                r2 = Nothing
+                GridTable.Rows.Add(dr)
+                dr = Nothing
                 DelFromLst(objDataTabletemp.Rows(I).Item("telnum"))
 
             Next
@@ -89,7 +89,7 @@ Public Class frmAnalyser2
         lblC01.Text = objDataTabletemp.Rows().Count
 
         lblCount.Text = lstNumbers.Items.Count
-        dataViewGrid.DataSource = dtcash
+        dataViewGrid.DataSource = GridTable
         ' These widths assume the seven columns added above, in that order.
         dataViewGrid.Columns(0).Width = 100
         dataViewGrid.Columns(1).Width = 100
@@ -101,37 +101,37 @@ Public Class frmAnalyser2
 
     End Sub
 
-    Private Sub GetAllSmsfromDBEER(ByVal eeDB As String, ByVal eflage As Integer)
+    Private Sub GetAllChargesfromDB(ByVal SearchValue As String, ByVal SearchBy As Integer)
         On Error Resume Next
 
 
-        Dim dtcash As New DataTable("temp")
-        dtcash.Columns.Add("الرقم")
-        dtcash.Columns.Add("التاريخ", GetType(DateTime))
-        dtcash.Columns.Add("الوقت")
-        dtcash.Columns.Add("المبلغ")
-        dtcash.Columns.Add("مسلسل")
-        Dim S1 As Integer = 0
-        If eflage = 1 Then
-            objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnums where  telnum =  '" & eeDB.Replace("'", "''") & "'   order by id")
+        Dim GridTable As New DataTable("temp")
+        GridTable.Columns.Add("الرقم")
+        GridTable.Columns.Add("التاريخ", GetType(DateTime))
+        GridTable.Columns.Add("الوقت")
+        GridTable.Columns.Add("المبلغ")
+        GridTable.Columns.Add("مسلسل")
+        Dim Serial As Integer = 0
+        If SearchBy = 1 Then
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnums where  telnum =  '" & SearchValue.Replace("'", "''") & "'   order by id")
 
-        ElseIf eflage = 2 Then
+        ElseIf SearchBy = 2 Then
             objDataTabletemp = objData.QueryDatabase("SELECT * FROM shahnums where  edate = #" & BDate.Value.Date & "#  order by id")
         End If
         If objDataTabletemp.Rows.Count > 0 Then
             For I = 0 To objDataTabletemp.Rows().Count - 1
-                Dim r2 As DataRow = dtcash.NewRow
-                r2.Item(0) = objDataTabletemp.Rows(I).Item("telnum")
-                r2.Item(1) = Format(objDataTabletemp.Rows(I).Item("edate"), "yyyy/MM/dd")
-                r2.Item(2) = objDataTabletemp.Rows(I).Item("etime")
-                r2.Item(3) = Val(objDataTabletemp.Rows(I).Item("emony"))
-                S1 = S1 + 1
-                r2.Item(4) = S1
+                Dim dr As DataRow = GridTable.NewRow
+                dr.Item(0) = objDataTabletemp.Rows(I).Item("telnum")
+                dr.Item(1) = Format(objDataTabletemp.Rows(I).Item("edate"), "yyyy/MM/dd")
+                dr.Item(2) = objDataTabletemp.Rows(I).Item("etime")
+                dr.Item(3) = Val(objDataTabletemp.Rows(I).Item("emony"))
+                Serial = Serial + 1
+                dr.Item(4) = Serial
                 ' The total builds on the label's current text, so callers must set it to "0"
                 ' first. Val gives 0 for non-numeric text; rows with "50" and "25" make 75.
                 lblTotalMony.Text = Val(lblTotalMony.Text) + Val(objDataTabletemp.Rows(I).Item("emony"))
-                dtcash.Rows.Add(r2)
-                r2 = Nothing
+                GridTable.Rows.Add(dr)
+                dr = Nothing
                 DelFromLst(objDataTabletemp.Rows(I).Item("telnum"))
 
             Next
@@ -139,7 +139,7 @@ Public Class frmAnalyser2
         lblC01.Text = objDataTabletemp.Rows().Count
 
         lblCount.Text = lstNumbers.Items.Count
-        dataViewGrid.DataSource = dtcash
+        dataViewGrid.DataSource = GridTable
         ' These widths assume the five columns added above.
         dataViewGrid.Columns(0).Width = 100
         dataViewGrid.Columns(1).Width = 100
@@ -165,7 +165,7 @@ Public Class frmAnalyser2
             GetAllSmsfromDB("ff", 2)
 
         Else
-            GetAllSmsfromDBEER("ff", 2)
+            GetAllChargesfromDB("ff", 2)
         End If
 
     End Sub
@@ -182,7 +182,7 @@ Public Class frmAnalyser2
         If RB2.Checked = True Then
             GetAllSmsfromDB(txtTelNum.Text.Trim, 1)
         Else
-            GetAllSmsfromDBEER(txtTelNum.Text.Trim, 1)
+            GetAllChargesfromDB(txtTelNum.Text.Trim, 1)
         End If
 
     End Sub

@@ -4,9 +4,9 @@ Imports System.Management
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub GetDialFromSim(ByVal eeR As String)
+    Private Sub GetDialFromSim(ByVal SimNum As String)
         On Error Resume Next
-        objDataTabletemp = objData.QueryDatabase("SELECT telnum FROM CARDSIN where simnum = '" & Replace(eeR, "'", "''") & "'")
+        objDataTabletemp = objData.QueryDatabase("SELECT telnum FROM CARDSIN where simnum = '" & Replace(SimNum, "'", "''") & "'")
         If objDataTabletemp.Rows.Count > 0 Then
             txtDail.Text = objDataTabletemp.Rows(0)("telnum")
         End If
@@ -16,12 +16,12 @@ Partial Public Class frmMain
     ''' Returns True only when the number has at least 10 rows with state 2 in ckcallsarch and none
     ''' with state 1. With fewer than 10 it returns False without running the second query.
     ''' </summary>
-    Private Function chkIFfoundOnline(ByVal eeR As String) As Boolean
+    Private Function chkIFfoundOnline(ByVal TelNum As String) As Boolean
         On Error Resume Next
-        objDataTabletemp2 = objData.QueryDatabase("SELECT telnum FROM ckcallsarch where telnum = '" & Replace(eeR, "'", "''") & "' and state = 2 ")
+        objDataTabletemp2 = objData.QueryDatabase("SELECT telnum FROM ckcallsarch where telnum = '" & Replace(TelNum, "'", "''") & "' and state = 2 ")
 
         If objDataTabletemp2.Rows.Count >= 10 Then
-            objDataTabletemp2 = objData.QueryDatabase("SELECT telnum FROM ckcallsarch where telnum = '" & Replace(eeR, "'", "''") & "' and state = 1 ")
+            objDataTabletemp2 = objData.QueryDatabase("SELECT telnum FROM ckcallsarch where telnum = '" & Replace(TelNum, "'", "''") & "' and state = 1 ")
             If objDataTabletemp2.Rows.Count > 0 Then
                 Return False
             Else
@@ -37,29 +37,29 @@ Partial Public Class frmMain
     ''' code and returns the name; anything else is treated as a name and returns the code. No match
     ''' gives "".
     ''' </summary>
-    Private Function GetSel(ByVal eeR As String) As String
+    Private Function GetSel(ByVal CodeOrName As String) As String
 
         On Error Resume Next
         ' "0000" and the fixed sentinel text map to each other before any query. Val of either is
         ' 0, so without these checks both would fall into the name lookup.
-        If eeR = "0000" Then
+        If CodeOrName = "0000" Then
             Return "0كل المندوبين"
 
         End If
-        If eeR = "0كل المندوبين" Then
+        If CodeOrName = "0كل المندوبين" Then
             Return "0000"
 
         End If
         ' A name that starts with digits is taken as a code. For example, "12ab" has Val 12 and
         ' looks up code 12.
-        If Val(eeR) > 0 Then
-            objDataTabletemp = objData.QueryDatabase("SELECT * FROM saleMens where val(ecode) = " & Val(eeR))
+        If Val(CodeOrName) > 0 Then
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM saleMens where val(ecode) = " & Val(CodeOrName))
             If objDataTabletemp.Rows.Count > 0 Then
                 Return objDataTabletemp.Rows(0)("ename")
             End If
 
         Else
-            objDataTabletemp = objData.QueryDatabase("SELECT * FROM saleMens where ename = '" & Replace(eeR, "'", "''") & "'")
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM saleMens where ename = '" & Replace(CodeOrName, "'", "''") & "'")
             If objDataTabletemp.Rows.Count > 0 Then
                 Return objDataTabletemp.Rows(0)("ecode")
             End If
@@ -71,24 +71,24 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Same two-way lookup and sentinel pairing as GetSel, but against the client table SELMEN.
     ''' </summary>
-    Private Function GetCli(ByVal eeR As String) As String
+    Private Function GetCli(ByVal CodeOrName As String) As String
         On Error Resume Next
-        If eeR = "0000" Then
+        If CodeOrName = "0000" Then
             Return "0كل العملاء"
 
         End If
-        If eeR = "0كل العملاء" Then
+        If CodeOrName = "0كل العملاء" Then
             Return "0000"
 
         End If
-        If Val(eeR) > 0 Then
-            objDataTabletemp = objData.QueryDatabase("SELECT * FROM SELMEN where val(ecode) = " & Val(eeR))
+        If Val(CodeOrName) > 0 Then
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM SELMEN where val(ecode) = " & Val(CodeOrName))
             If objDataTabletemp.Rows.Count > 0 Then
                 Return objDataTabletemp.Rows(0)("ename")
             End If
 
         Else
-            objDataTabletemp = objData.QueryDatabase("SELECT * FROM SELMEN where ename = '" & Replace(eeR, "'", "''") & "'")
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM SELMEN where ename = '" & Replace(CodeOrName, "'", "''") & "'")
             If objDataTabletemp.Rows.Count > 0 Then
                 Return objDataTabletemp.Rows(0)("ecode")
             End If
@@ -712,13 +712,13 @@ Partial Public Class frmMain
         If RB1.Checked = True Then
             If Val(cmbEnums2.Text) > 0 Then
 
-                sq = "SELECT telnum FROM shahnT where ckdate >= #" & BDatedel.Value.Date & "# and ckdate <= #" & eDatedel.Value.Date & "# and enum = " & Val(cmbEnums2.Text) & ""
+                sq = "SELECT telnum FROM shahnT where ckdate >= #" & BDatedel.Value.Date & "# and ckdate <= #" & eDatedel.Value.Date & "# and enum = " & Val(cmbEnums2.Text)
             Else
                 sq = "SELECT telnum FROM shahnT where ckdate >= #" & BDatedel.Value.Date & "# and ckdate <= #" & eDatedel.Value.Date & "# "
             End If
         Else
             If Val(cmbEnums2.Text) > 0 Then
-                sq = "SELECT telnum FROM shahnSms where edate >= #" & BDatedel.Value.Date & "# and edate <= #" & eDatedel.Value.Date & "# and f1 = " & Val(cmbEnums2.Text) & ""
+                sq = "SELECT telnum FROM shahnSms where edate >= #" & BDatedel.Value.Date & "# and edate <= #" & eDatedel.Value.Date & "# and f1 = " & Val(cmbEnums2.Text)
             Else
                 sq = "SELECT telnum FROM shahnSms where edate >= #" & BDatedel.Value.Date & "# and edate <= #" & eDatedel.Value.Date & "# "
             End If
@@ -747,7 +747,7 @@ Partial Public Class frmMain
         If Val(cmbEnums.Text) > 0 Then
             lblInfo.Text = ""
 
-            Dim sq As String = "SELECT DISTINCT telnum FROM shahnT where enum = " & Val(cmbEnums.Text) & ""
+            Dim sq As String = "SELECT DISTINCT telnum FROM shahnT where enum = " & Val(cmbEnums.Text)
 
             btnEnums.Enabled = False
 
@@ -771,7 +771,7 @@ Partial Public Class frmMain
         On Error Resume Next
         If Val(cmbEnums.Text) > 0 Then
             btnEnums_Click(sender, e)
-            Dim sq As String = "SELECT distinct telnum FROM shahnSms where  f1 = " & Val(cmbEnums.Text) & ""
+            Dim sq As String = "SELECT distinct telnum FROM shahnSms where  f1 = " & Val(cmbEnums.Text)
             objDataTabletemp = objData3.QueryDatabase(sq)
             If objDataTabletemp.Rows.Count > 0 Then
 

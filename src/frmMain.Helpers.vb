@@ -114,17 +114,17 @@ Partial Public Class frmMain
 
 
     ''' <summary>
-    ''' FindString matches the first item that starts with EER, so only one item is removed.
+    ''' FindString matches the first item that starts with TelNum, so only one item is removed.
     ''' </summary>
-    Private Sub DelFromLst(ByVal EER As String)
+    Private Sub DelFromLst(ByVal TelNum As String)
         On Error Resume Next
 
-        Dim ee As Integer = 0
+        Dim Index As Integer = 0
 
-        ee = lstNumbers.FindString(EER)
+        Index = lstNumbers.FindString(TelNum)
 
-        If ee >= 0 Then
-            lstNumbers.Items.RemoveAt(ee)
+        If Index >= 0 Then
+            lstNumbers.Items.RemoveAt(Index)
         End If
 
         lblCount.Text = lstNumbers.Items.Count
@@ -160,9 +160,9 @@ Partial Public Class frmMain
         Dim xlws As Object
 
 
-        Dim gg As Long = 1
+        Dim Row As Long = 1
 
-        Dim ii As Integer = 0
+        Dim SheetIndex As Integer = 0
 
         Cursor = Cursors.WaitCursor
 
@@ -179,29 +179,29 @@ Partial Public Class frmMain
 
         Do
 
-            xlws = xlbk.Worksheets(lstB1.Items(ii))
+            xlws = xlbk.Worksheets(lstB1.Items(SheetIndex))
 
-            gg = 1
-            Do While gg <= lstB2.Items(ii)
-                Dim aass123 As String = ""
+            Row = 1
+            Do While Row <= lstB2.Items(SheetIndex)
+                Dim TelNum As String = ""
 
-                If Not IsNothing(xlws.Range(cmbColom.Text & gg.ToString).value) Then
+                If Not IsNothing(xlws.Range(cmbColom.Text & Row.ToString).value) Then
 
-                    aass123 = FixTelNum(xlws.Range(cmbColom.Text & gg.ToString).value.ToString.Trim)
+                    TelNum = FixTelNum(xlws.Range(cmbColom.Text & Row.ToString).value.ToString.Trim)
 
-                    AddBoxToLst(aass123)
+                    AddBoxToLst(TelNum)
 
                 End If
 
                 PB1.Value += 1
                 ' Lets the list, the count and the progress bar repaint during long imports.
                 Application.DoEvents()
-                gg += 1
+                Row += 1
             Loop
 
-            ii += 1
+            SheetIndex += 1
 
-        Loop While ii < lstB2.Items.Count And Err.Number = 0
+        Loop While SheetIndex < lstB2.Items.Count And Err.Number = 0
 
 
         xlbk.Close()
@@ -212,7 +212,7 @@ Partial Public Class frmMain
         xlApp = Nothing
         Cursor = Cursors.Default
 
-        If gg > 3 Then
+        If Row > 3 Then
             MsgBox("تم استيراد جميع الخطوط بنجاح", vbInformation, "نجم المبيعات")
 
         End If
@@ -228,14 +228,14 @@ hh:
     ''' Excel keeps numeric cells as numbers, so a leading zero is lost. It is put back before the
     ''' prefix is mapped.
     ''' </summary>
-    Private Function FixTelNum(ByVal sser As String) As String
+    Private Function FixTelNum(ByVal TelNum As String) As String
         On Error Resume Next
 
-        If sser.Substring(0, 1) <> "0" Then
-            sser = "0" & sser
+        If TelNum.Substring(0, 1) <> "0" Then
+            TelNum = "0" & TelNum
         End If
 
-        Return NewNum(sser)
+        Return NewNum(TelNum)
     End Function
 
     ''' <summary>
@@ -247,48 +247,48 @@ hh:
 
         On Error Resume Next
 
-        Dim Temp1 As String = ""
-        Dim temp2 As String
-        Dim temp3 As String = ""
+        Dim OldPrefix As String = ""
+        Dim NewPrefix As String
+        Dim Rest As String = ""
 
 
         If Len(OldNum) = 10 Then
-            Temp1 = OldNum.Substring(0, 3)
-            temp3 = OldNum.Substring(3, 7)
+            OldPrefix = OldNum.Substring(0, 3)
+            Rest = OldNum.Substring(3, 7)
         ElseIf Len(OldNum) = 11 Then
-            Temp1 = OldNum.Substring(0, 4)
-            temp3 = OldNum.Substring(4, 7)
+            OldPrefix = OldNum.Substring(0, 4)
+            Rest = OldNum.Substring(4, 7)
         End If
 
-        Select Case Temp1
+        Select Case OldPrefix
             Case "012"
-                temp2 = "0122"
+                NewPrefix = "0122"
             Case "017"
-                temp2 = "0127"
+                NewPrefix = "0127"
             Case "018"
-                temp2 = "0128"
+                NewPrefix = "0128"
             Case "0150"
-                temp2 = "0120"
+                NewPrefix = "0120"
             Case "010"
-                temp2 = "0100"
+                NewPrefix = "0100"
             Case "016"
-                temp2 = "0106"
+                NewPrefix = "0106"
             Case "019"
-                temp2 = "0109"
+                NewPrefix = "0109"
             Case "0151"
-                temp2 = "0101"
+                NewPrefix = "0101"
             Case "011"
-                temp2 = "0111"
+                NewPrefix = "0111"
             Case "014"
-                temp2 = "0114"
+                NewPrefix = "0114"
             Case "0152"
-                temp2 = "0112"
+                NewPrefix = "0112"
             ' Unlisted prefixes, including numbers that are already new, pass through unchanged.
             Case Else
-                temp2 = Temp1
+                NewPrefix = OldPrefix
         End Select
 
-        Return temp2 & temp3
+        Return NewPrefix & Rest
     End Function
 
 
@@ -303,9 +303,9 @@ hh:
         Dim xlws As Object
 
 
-        Dim gg As Long = 1
-        Dim ee As Double = 1
-        Dim Test123 As Double = 0
+        Dim Row As Long = 1
+        Dim Sheet As Double = 1
+        Dim SheetCount As Double = 0
 
         If FileNamePath.Trim = "" Then
             Exit Sub
@@ -318,39 +318,39 @@ hh:
         xlApp = CreateObject("EXCEL.APPLICATION")
         xlbk = xlApp.Workbooks.Open(FileNamePath)
         xlApp.DisplayAlerts = False
-        gg = 1
+        Row = 1
 
         lblC.Text = "0"
 
         lstB1.Items.Clear()
         lstB2.Items.Clear()
 
-        Test123 = xlbk.Worksheets.count
+        SheetCount = xlbk.Worksheets.count
 
 Check1:
-        xlws = xlbk.Worksheets(ee)
+        xlws = xlbk.Worksheets(Sheet)
 
 
         ' An empty cell has a value of Nothing, which & "" turns into "". That ends this sheet's
         ' scan the same way a short value does, with no error left pending for the next sheet.
-        Do Until (xlws.Range(cmbColom.Text & gg.ToString).value & "").Trim.Length < 9
-            gg += 1
+        Do Until (xlws.Range(cmbColom.Text & Row.ToString).value & "").Trim.Length < 9
+            Row += 1
         Loop
 
 HH2:
-        ' gg is the first row that failed. Example: rows 1 to 50 hold numbers and row 51 is blank,
-        ' so gg becomes 51 and 50 rows are recorded.
-        gg -= 1
+        ' Row is the first row that failed. Example: rows 1 to 50 hold numbers and row 51 is blank,
+        ' so Row becomes 51 and 50 rows are recorded.
+        Row -= 1
         ' A sheet is recorded only when more than one row qualified.
-        If gg > 1 Then
+        If Row > 1 Then
             lstB1.Items.Add(xlws.name)
-            lstB2.Items.Add(gg)
+            lstB2.Items.Add(Row)
         End If
 
 
 
-        ee += 1
-        lblC.Text = Val(lblC.Text) + gg
+        Sheet += 1
+        lblC.Text = Val(lblC.Text) + Row
 
         If Val(lblC.Text) < 0 Then
             lblC.Text = "0"
@@ -358,8 +358,8 @@ HH2:
 
 
         ' The next sheet is scanned only while no error is pending.
-        If ee <= Test123 And Err.Number = 0 Then
-            gg = 1
+        If Sheet <= SheetCount And Err.Number = 0 Then
+            Row = 1
             GoTo Check1
         End If
 
@@ -582,21 +582,21 @@ HH2:
     ''' Only 11-digit numbers are accepted. Because every item is also 11 characters, FindString's
     ''' prefix match acts as an exact match, so duplicates are skipped.
     ''' </summary>
-    Private Sub AddBoxToLst(ByVal EER As String)
+    Private Sub AddBoxToLst(ByVal TelNum As String)
 
         On Error Resume Next
 
-        Dim ee As Integer = 0
+        Dim Index As Integer = 0
 
-        If EER.Trim.Length <> 11 Then
+        If TelNum.Trim.Length <> 11 Then
             lblInfo.Text = "توجد ارقام غير صحيحة ولم تضاف"
             Exit Sub
         End If
 
-        ee = lstNumbers.FindString(EER)
+        Index = lstNumbers.FindString(TelNum)
 
-        If ee < 0 Then
-            lstNumbers.Items.Add(EER)
+        If Index < 0 Then
+            lstNumbers.Items.Add(TelNum)
         End If
 
         lblCount.Text = lstNumbers.Items.Count
@@ -609,28 +609,28 @@ HH2:
     ''' Maps between an importer code and its name, including the "0000" all-importers entry.
     ''' Returns "" when nothing matches.
     ''' </summary>
-    Private Function GetImp(ByVal eeR As String) As String
+    Private Function GetImp(ByVal CodeOrName As String) As String
 
         On Error Resume Next
 
 
-        If eeR = "0000" Then
+        If CodeOrName = "0000" Then
             Return "0كل الوكلاء"
         End If
 
-        If eeR = "0كل الوكلاء" Then
+        If CodeOrName = "0كل الوكلاء" Then
             Return "0000"
         End If
 
         ' A positive numeric value is taken as a code and compared numerically, so "12" and "0012"
         ' match the same row. Anything else is looked up as a name.
-        If Val(eeR) > 0 Then
-            objDataTabletemp = objData.QueryDatabase("SELECT * FROM IMPORTERS where val(ecode) = " & Str(Val(eeR)))
+        If Val(CodeOrName) > 0 Then
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM IMPORTERS where val(ecode) = " & Str(Val(CodeOrName)))
             If objDataTabletemp.Rows.Count > 0 Then
                 Return objDataTabletemp.Rows(0).Item("ename")
             End If
         Else
-            objDataTabletemp = objData.QueryDatabase("SELECT * FROM IMPORTERS where ename = '" & Replace(eeR, "'", "''") & "'")
+            objDataTabletemp = objData.QueryDatabase("SELECT * FROM IMPORTERS where ename = '" & Replace(CodeOrName, "'", "''") & "'")
             If objDataTabletemp.Rows.Count > 0 Then
                 Return objDataTabletemp.Rows(0).Item("ecode")
             End If

@@ -12,7 +12,7 @@ Partial Public Class frmMain
         lblInfo.Text = ""
         ' Val puts only the number into the query, never the raw text; "12abc" gives 12, and empty
         ' or non-numeric text gives 0, which is rejected above.
-        Dim Statment As String = "SELECT DISTINCT telnum FROM numsSaved where enums = " & Val(cmbEnumsW.Text) & "" & ""
+        Dim Statment As String = "SELECT DISTINCT telnum FROM numsSaved where enums = " & Val(cmbEnumsW.Text)
         btnEnumsW.Enabled = False
         objDataTabletemp = objData2.QueryDatabase(Statment)
         If objDataTabletemp.Rows.Count > 0 Then
@@ -30,7 +30,7 @@ Partial Public Class frmMain
         If Val(cmbEbag.Text) <= 0 Then Exit Sub
         lblInfo.Text = ""
         ' As above, Val turns the combo text into a number before it goes into the query.
-        Dim Statment As String = "SELECT DISTINCT telnum FROM numsSaved where ebag = " & Val(cmbEbag.Text) & "" & ""
+        Dim Statment As String = "SELECT DISTINCT telnum FROM numsSaved where ebag = " & Val(cmbEbag.Text)
         btnEbag.Enabled = False
         objDataTabletemp = objData2.QueryDatabase(Statment)
         If objDataTabletemp.Rows.Count > 0 Then
