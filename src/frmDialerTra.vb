@@ -90,19 +90,19 @@ Public Class frmDialerTra
 
     Private Function GettimefromNow() As String
         On Error Resume Next
-        Dim TimeXF As String
+        Dim TimeText As String
         Dim Hour As Integer = Now.Hour
         ' 12-hour clock: 13:05:09 gives "01:05:09 PM"; the midnight hour stays 00 with AM.
         If Hour > 12 Then
             Hour = Hour - 12
         End If
-        TimeXF = Hour.ToString("00") & ":" & Now.Minute.ToString("00") & ":" & Now.Second.ToString("00")
+        TimeText = Hour.ToString("00") & ":" & Now.Minute.ToString("00") & ":" & Now.Second.ToString("00")
         If Now.Hour >= 12 Then
-            TimeXF = TimeXF & " PM"
+            TimeText = TimeText & " PM"
         Else
-            TimeXF = TimeXF & " AM"
+            TimeText = TimeText & " AM"
         End If
-        GettimefromNow = TimeXF
+        GettimefromNow = TimeText
     End Function
 
     ''' <summary>
@@ -138,11 +138,11 @@ Public Class frmDialerTra
     ''' Returns the amount from the first shahnT row for this number, or 0 when there is none. Any
     ''' nonzero result means the number was charged before, in any batch.
     ''' </summary>
-    Private Function chkIfThisNumberCharge(eerX As String) As Integer
+    Private Function chkIfThisNumberCharge(TelNum As String) As Integer
         On Error Resume Next
         Dim SQL As String
         Dim IEmoney As Integer
-        SQL = "SELECT emony FROM shahnT where telnum = '" & eerX.Replace("'", "''") & "' "
+        SQL = "SELECT emony FROM shahnT where telnum = '" & TelNum.Replace("'", "''") & "' "
         objDataTabletemp = objData.QueryDatabase(SQL)
         If objDataTabletemp.Rows.Count > 0 Then
             IEmoney = objDataTabletemp.Rows.Item(0).Item("emony")
@@ -154,7 +154,7 @@ Public Class frmDialerTra
     Private Sub TestNumbers()
         On Error Resume Next
         Dim I As Integer = 0
-        Dim i2 As Integer
+        Dim EarlierAmount As Integer
         lblTestSpeed.Text = ""
         lblRemTime.Text = ""
         lblFinTime.Text = ""
@@ -167,7 +167,7 @@ Public Class frmDialerTra
         begainTime = Now.Ticks
         Do Until I > lstNumbers.Items.Count - 1
             ' Only NA entries are attempted; OK, ERROR, UnKhown and Charged B4 are passed over.
-            If lstStatus.Items.Item(I) <> "NA" Then GoTo chargandg
+            If lstStatus.Items.Item(I) <> "NA" Then GoTo NextNumber
             lblProgress.Text = "جارى شحن رقم  " & lstNumbers.Items(I)
             Application.DoEvents()
 
@@ -180,14 +180,14 @@ Public Class frmDialerTra
             End If
             msgReply = "NA"
             If chkDontCharge.Checked = True Then
-                i2 = chkIfThisNumberCharge(lstNumbers.Items.Item(I))
-                If i2 > 0 Then
+                EarlierAmount = chkIfThisNumberCharge(lstNumbers.Items.Item(I))
+                If EarlierAmount > 0 Then
                     lstStatus.Items(I) = "Charged B4"
                     ' A previously charged number is listed with the amount found and is not sent
                     ' again.
                     lstNumbers2.Items.Add(lstNumbers.Items.Item(I))
-                    lstStatus2.Items.Add(i2)
-                    GoTo chargandg
+                    lstStatus2.Items.Add(EarlierAmount)
+                    GoTo NextNumber
                 End If
             End If
             CurrIndexCharges = I
@@ -230,49 +230,44 @@ Public Class frmDialerTra
                 lblRemTime.Text = GetTimeElpsFromNum(RemTimeInSecs * TimeSpan.TicksPerSecond)
                 lblFinTime.Text = DateAdd(DateInterval.Second, RemTimeInSecs, Now).ToString
             End If
-chargandg:
+NextNumber:
             Application.DoEvents()
             I = I + 1
         Loop
-
-        If CancelFlag = True Then GoTo EndofAll
-        Exit Sub
-EndofAll:
-
     End Sub
 
     ''' <summary>
     ''' Converts ticks back to seconds as TestNumbers does; 3725 s format as "01:02:05".
     ''' </summary>
-    Private Function GetTimeElpsFromNum(EE As Long) As String
+    Private Function GetTimeElpsFromNum(Ticks As Long) As String
         On Error Resume Next
-        Dim TimeXFhou As String
-        Dim EEs As Long = EE / TimeSpan.TicksPerSecond
-        Dim RemTimeInHours As Integer
-        Dim RemTimeInMin As Integer
-        Dim RemTimeInRSec As Integer
-        RemTimeInHours = Int(EEs / 3600)
-        EEs = EEs - (RemTimeInHours * 3600)
-        RemTimeInMin = Int(EEs / 60)
-        EEs = EEs - (RemTimeInMin * 60)
-        RemTimeInRSec = EEs
+        Dim TimeText As String
+        Dim Total As Long = Ticks / TimeSpan.TicksPerSecond
+        Dim Hours As Integer
+        Dim Minutes As Integer
+        Dim Seconds As Integer
+        Hours = Int(Total / 3600)
+        Total = Total - (Hours * 3600)
+        Minutes = Int(Total / 60)
+        Total = Total - (Minutes * 60)
+        Seconds = Total
 
-        TimeXFhou = RemTimeInHours.ToString("00") & ":" & RemTimeInMin.ToString("00") & ":" & RemTimeInRSec.ToString("00")
-        GetTimeElpsFromNum = TimeXFhou
+        TimeText = Hours.ToString("00") & ":" & Minutes.ToString("00") & ":" & Seconds.ToString("00")
+        GetTimeElpsFromNum = TimeText
     End Function
 
 
-    Private Function chargeThisNumber(EE As String) As String
+    Private Function chargeThisNumber(TelNum As String) As String
         On Error Resume Next
         Dim OutCommand As String
         Dim INCommand As String
         Dim i2 As Integer
-        Dim NumToCh, EmonyB2 As String
+        Dim Request, Amount As String
 
 
         ' A number that is not 11 characters after trimming, a ChargePass shorter than 4, or an
         ' amount under 1 returns ERROR before anything is sent to the modem.
-        If EE.Trim.Length <> 11 Or publicdic.ChargePass.Length < 4 Or Val(txtEmony.Text) < 1 Then
+        If TelNum.Trim.Length <> 11 Or publicdic.ChargePass.Length < 4 Or Val(txtEmony.Text) < 1 Then
             chargeThisNumber = "ERROR"
             Exit Function
         End If
@@ -283,12 +278,12 @@ EndofAll:
         ModemPort.WriteLine(OutCommand & vbCr)
         Thread.Sleep(200)
 
-        EmonyB2 = Val(txtEmony.Text).ToString
+        Amount = Val(txtEmony.Text).ToString
 
 
-        NumToCh = "*557*" & _
-            EE.Trim & "*" & EmonyB2 + "#"
-        OutCommand = "AT+CUSD=1,""" & NumToCh & """,15"
+        Request = "*557*" & _
+            TelNum.Trim & "*" & Amount + "#"
+        OutCommand = "AT+CUSD=1,""" & Request & """,15"
 
         ModemPort.WriteLine(OutCommand & vbCr)
         Thread.Sleep(500)
@@ -308,8 +303,8 @@ ChargingAgain:
                 ' This reply is answered with "1", and polling restarts from ChargingAgain with a
                 ' fresh 41-read budget each time it matches.
                 If INCommand.Contains("0059006F0075002000610072006500200067006F0069006E006700200074006F0020007400720061006E0073006600650072") Then
-                    NumToCh = "1"
-                    OutCommand = "AT+CUSD=1,""" & NumToCh & """,15"
+                    Request = "1"
+                    OutCommand = "AT+CUSD=1,""" & Request & """,15"
                     ModemPort.WriteLine(OutCommand & vbCr)
                     Thread.Sleep(500)
                     GoTo ChargingAgain
@@ -478,14 +473,14 @@ L1:
         Thread.Sleep(300)
     End Sub
 
-    Private Sub SetSignalStrenth(teretstr As String)
+    Private Sub SetSignalStrenth(Reply As String)
         On Error Resume Next
-        Dim in1 As Integer
+        Dim StartAt As Integer
         Dim CurSignal As Integer
-        If teretstr.Length > 0 Then
-            in1 = teretstr.IndexOf("RSSI:")
-            If in1 >= 0 Then
-                CurSignal = Val(teretstr.Substring(in1 + 5, teretstr.Length - 5 - in1).Trim)
+        If Reply.Length > 0 Then
+            StartAt = Reply.IndexOf("RSSI:")
+            If StartAt >= 0 Then
+                CurSignal = Val(Reply.Substring(StartAt + 5, Reply.Length - 5 - StartAt).Trim)
                 ' 0 and 99 are treated as no signal; 99 is the standard "not known" value on this
                 ' scale.
                 If CurSignal = 0 Or CurSignal = 99 Then
@@ -523,15 +518,15 @@ L1:
     ''' <summary>
     ''' Same rules as SetSignalStrenth, applied to the number after "CSQ:" in an AT+CSQ reply.
     ''' </summary>
-    Private Sub SetSignalStrenthCSQ(teretstr As String)
+    Private Sub SetSignalStrenthCSQ(Reply As String)
         On Error Resume Next
-        Dim in1 As Integer
+        Dim StartAt As Integer
         Dim CurSignal As Integer
-        If teretstr.Length > 0 Then
-            in1 = teretstr.IndexOf("CSQ:")
-            If in1 >= 0 Then
+        If Reply.Length > 0 Then
+            StartAt = Reply.IndexOf("CSQ:")
+            If StartAt >= 0 Then
 
-                CurSignal = Val(teretstr.Substring(in1 + 4, teretstr.Length - 4 - in1).Trim)
+                CurSignal = Val(Reply.Substring(StartAt + 4, Reply.Length - 4 - StartAt).Trim)
                 If CurSignal = 0 Or CurSignal = 99 Then
                     lblSignal.Text = "00 %"
                     lblSignal.BackColor = Color.Red
@@ -618,7 +613,6 @@ EndEndp:
         btnRun.Enabled = True
         btnCancel.Enabled = False
         CancelFlag = False
-        Exit Sub
     End Sub
 
 
@@ -685,8 +679,8 @@ EndEndp:
         Dim i As Integer
         Dim pos As Integer
         Dim OutCommand As String
-        Dim MRequesterMsg As String
-        Dim CurentBalance As Double
+        Dim ReplyText As String
+        Dim Balance As Double
 
         If lblConnect.Text <> "Connected" Then
             txtInfo.Text = "مشكلة فى المودم" & vbCrLf _
@@ -712,11 +706,11 @@ EndEndp:
         Application.DoEvents()
 
 
-        Dim NumCH As String = "*888#"
-        Dim MrequestN As String
-        NumCH = Encode7Bit(NumCH)
+        Dim Request As String = "*888#"
+        Dim HexText As String
+        Request = Encode7Bit(Request)
 
-        OutCommand = "AT+CUSD=1,""" & NumCH & """,15"
+        OutCommand = "AT+CUSD=1,""" & Request & """,15"
 
         ModemPort.WriteLine(OutCommand & vbCr)
 
@@ -731,20 +725,20 @@ EndEndp:
                 pos = INCommand.IndexOf("+CUSD: 0,")
                 INCommand = INCommand.Substring(pos + 10, INCommand.Length - pos - 10).Trim.Trim("o").Trim(vbCrLf).Trim(vbCrLf).Trim
                 pos = INCommand.IndexOf(",")
-                MrequestN = INCommand.Substring(0, pos).Trim.Trim("""").Trim(",").Trim("""")
+                HexText = INCommand.Substring(0, pos).Trim.Trim("""").Trim(",").Trim("""")
 
                 ' The hex text between "+CUSD: 0," and the next comma is turned into bytes and
                 ' read as big-endian UTF-16.
-                Dim bytes As Byte() = StrToByteArray(MrequestN.Trim("""").Trim(",").Trim(""""))
-                MRequesterMsg = System.Text.Encoding.BigEndianUnicode.GetString(bytes)
-                If MRequesterMsg.Contains("رصيدك الحالى") Then
-                    pos = MRequesterMsg.IndexOf("الحالى")
+                Dim bytes As Byte() = StrToByteArray(HexText.Trim("""").Trim(",").Trim(""""))
+                ReplyText = System.Text.Encoding.BigEndianUnicode.GetString(bytes)
+                If ReplyText.Contains("رصيدك الحالى") Then
+                    pos = ReplyText.IndexOf("الحالى")
                     ' The balance is read from the 7 characters after the 6-character marker word;
                     ' Val stops at the first non-numeric character.
-                    CurentBalance = Val(MRequesterMsg.Substring(pos + 6, 7).Trim(""""))
+                    Balance = Val(ReplyText.Substring(pos + 6, 7).Trim(""""))
                     txtInfo.Text = "تحديث الرصيد" & vbCrLf _
                                    & txtInfo.Text
-                    lblBalance.Text = CurentBalance
+                    lblBalance.Text = Balance
                     ' lblFirstBalance is set only while it still reads ND, so the first successful
                     ' read fixes the starting balance for EstimatedBalanceLabel.
                     If lblFirstBalance.Text = "ND" Then
@@ -778,7 +772,6 @@ EndEndp:
         INCommand = ModemPort.ReadExisting
         If INCommand.Contains("CSQ:") Then
             SetSignalStrenthCSQ(INCommand)
-            GoTo EndFinTimer1
         End If
 EndFinTimer1:
     End Sub

@@ -76,12 +76,12 @@ Partial Public Class frmMain
         On Error GoTo L0
         Dim filename As String = ""
         Dim xlapp, xlbook, xlsheet As Object
-        Dim ad, s As Double
-        Dim FileToOpen As String
-        s = 0
+        Dim Row, Index As Double
+        Dim DefaultName As String
+        Index = 0
         ' Numbers start at row 3 because A1 holds the export time; with 4 numbers they fill A3 to
         ' A6.
-        ad = 3
+        Row = 3
 
         If lstNumbers.Items.Count > 0 Then
         Else
@@ -90,10 +90,10 @@ Partial Public Class frmMain
         End If
 
 
-        FileToOpen = "Dials_" & DateAndTime.Today.Month.ToString & "_" & DateAndTime.Today.Day.ToString
+        DefaultName = "Dials_" & DateAndTime.Today.Month.ToString & "_" & DateAndTime.Today.Day.ToString
 
-        If Len(FileToOpen) > 2 Then
-            filename = OpensaveAs(FileToOpen)
+        If Len(DefaultName) > 2 Then
+            filename = OpensaveAs(DefaultName)
         Else
             Exit Sub
         End If
@@ -110,10 +110,10 @@ Partial Public Class frmMain
 
         xlsheet = xlbook.Worksheets("Sheet1") 'Makes sheet1 active - the sheet you specify
         xlsheet.Range("A1").Value = Now.ToString
-        While s <= lstNumbers.Items.Count - 1
-            xlsheet.Range(("A" & ad.ToString)).Value = lstNumbers.Items.Item(s)
-            ad = ad + 1
-            s += 1
+        While Index <= lstNumbers.Items.Count - 1
+            xlsheet.Range(("A" & Row.ToString)).Value = lstNumbers.Items.Item(Index)
+            Row = Row + 1
+            Index += 1
 
         End While
 

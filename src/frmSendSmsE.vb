@@ -39,18 +39,18 @@ Public Class frmSendSmsE
 
     Private Function GettimefromNow() As String
         On Error Resume Next
-        Dim rt As String
-        Dim AMPM As Integer
-        AMPM = Now.Hour
+        Dim TimeText As String
+        Dim Hour As Integer
+        Hour = Now.Hour
         ' Hours 13 to 23 become 01 to 11. Hour 0 stays "00" and hour 12 stays "12".
-        If AMPM > 12 Then AMPM = AMPM - 12
-        rt = AMPM.ToString("00") & ":" & Now.Minute.ToString("00") & ":" & Now.Second.ToString("00")
+        If Hour > 12 Then Hour = Hour - 12
+        TimeText = Hour.ToString("00") & ":" & Now.Minute.ToString("00") & ":" & Now.Second.ToString("00")
         If Now.Hour >= 12 Then
-            rt = rt & " " & "PM"
+            TimeText = TimeText & " " & "PM"
         Else
-            rt = rt & " " & "AM"
+            TimeText = TimeText & " " & "AM"
         End If
-        Return rt
+        Return TimeText
     End Function
 
     Private Sub cLEARaLLSMS()
@@ -79,18 +79,16 @@ Public Class frmSendSmsE
         lblRemTime.Text = ""
         lblFinTime.Text = ""
 
-        Dim Ssp As Long
-        Dim rtime As Long
+        Dim SpeedInHours As Long
+        Dim SpeedInSecs As Long
 
         If Not SP1.IsOpen Then SP1.Open()
         ' Pending input is drained so that later ReadExisting calls see only new replies.
         SP1.ReadExisting()
-        Dim RX As String
 
         ' The modem must be in PDU mode before SendPDU writes hex PDUs. cLEARaLLSMS leaves it in
         ' text mode.
-        RX = "AT+CMGF=0"
-        SP1.WriteLine(RX & vbCr)
+        SP1.WriteLine("AT+CMGF=0" & vbCr)
         Thread.Sleep(500)
 
         begainTime = Now.Ticks
@@ -123,48 +121,42 @@ ENDTHIS:
             lblElapsTime.Text = GetTimeElpsFromNum(ElapsTimec)
             If Val(lblC01.Text) < 1 Then GoTo NextStep
 
-            rtime = Int(ElapsTimec / TimeSpan.TicksPerSecond / Val(lblC01.Text))
-            If rtime >= 1 Then Ssp = Int(3600 / rtime)
+            SpeedInSecs = Int(ElapsTimec / TimeSpan.TicksPerSecond / Val(lblC01.Text))
+            If SpeedInSecs >= 1 Then SpeedInHours = Int(3600 / SpeedInSecs)
 
-            lblTestSpeed.Text = Ssp & " /Hr"
-            Dim astime As Long = Val(lblC02.Text) * rtime
-            lblRemTime.Text = GetTimeElpsFromNum(astime * TimeSpan.TicksPerSecond)
+            lblTestSpeed.Text = SpeedInHours & " /Hr"
+            Dim RemTimeInSecs As Long = Val(lblC02.Text) * SpeedInSecs
+            lblRemTime.Text = GetTimeElpsFromNum(RemTimeInSecs * TimeSpan.TicksPerSecond)
 
-            lblFinTime.Text = DateAdd(DateInterval.Second, astime, Now).ToString
+            lblFinTime.Text = DateAdd(DateInterval.Second, RemTimeInSecs, Now).ToString
 
 NextStep:
             Application.DoEvents()
             msgi = msgi + 1
         Loop
-
-        If CancelFlag Then GoTo EndStep
-
-
-EndStep:
-
     End Sub
 
-    Private Function GetTimeElpsFromNum(ByVal EE As Long) As String
+    Private Function GetTimeElpsFromNum(ByVal Ticks As Long) As String
         On Error Resume Next
-        Dim rts As String
-        Dim Fsecc, Fminc, Fhorc As Integer
-        Dim sec As Long
-        sec = EE / TimeSpan.TicksPerSecond
-        Fhorc = Int(sec / 3600)
-        sec = sec - (Fhorc * 3600)
-        Fminc = Int(sec / 60)
-        sec = sec - (Fminc * 60)
-        Fsecc = sec
-        rts = Fhorc.ToString("00") & ":" & Fminc.ToString("00") & ":" & Fsecc.ToString("00")
-        Return rts
+        Dim TimeText As String
+        Dim Seconds, Minutes, Hours As Integer
+        Dim Total As Long
+        Total = Ticks / TimeSpan.TicksPerSecond
+        Hours = Int(Total / 3600)
+        Total = Total - (Hours * 3600)
+        Minutes = Int(Total / 60)
+        Total = Total - (Minutes * 60)
+        Seconds = Total
+        TimeText = Hours.ToString("00") & ":" & Minutes.ToString("00") & ":" & Seconds.ToString("00")
+        Return TimeText
     End Function
 
-    Private Sub chargeThisNumber(ByVal EE As String)
+    Private Sub chargeThisNumber(ByVal TelNum As String)
         On Error Resume Next
         Thread.Sleep(Val(TXTp1.Text))
 
         SendFailed = False
-        SendSMS(txtSMS.Text.Trim, EE)
+        SendSMS(txtSMS.Text.Trim, TelNum)
         ' A message the modem refused is not counted as sent.
         If Not SendFailed Then lblC01.Text = Val(lblC01.Text) + 1
         ' Remaining is the total count minus the count sent.
@@ -196,7 +188,7 @@ EndStep:
 
 
 
-        PDUCodes = GetPDU("+20112008000", numb, Val(DataCodingSchem), Val(SMS.Encoder.SMS.ENUM_TP_VALID_PERIOD.Maximum), 0, False, txtSMS.Text)
+        PDUCodes = GetPDU("+20112008000", numb, DataCodingSchem, SMS.Encoder.SMS.ENUM_TP_VALID_PERIOD.Maximum, 0, False, txtSMS.Text)
 
         Application.DoEvents()
         Dim i As Integer
@@ -218,16 +210,16 @@ EndStep:
         ' ======= Check the type of the used data coding scheme (character set)... >>> >>> >>>
 
         ' ------- Default alphabet (Latin one, character set does not support Arabic characters)...
-        Dim popoops As Integer
+        Dim Concatenated As Integer
         Select Case DataCodingScheme
             Case SMS.Encoder.SMS.ENUM_TP_DCS.DefaultAlphabet
 
                 ' Above 160 default-alphabet characters, or 70 UCS2 characters, the text goes as a
-                ' concatenated message. Otherwise popoops stays 0 and one PDU is built.
+                ' concatenated message. Otherwise Concatenated stays 0 and one PDU is built.
                 If txtSMS.TextLength > 160 Then
                     ' ------- Concatenated SMS...
                     SMSObject = New SMS.Encoder.ConcatenatedShortMessage
-                    popoops = 1
+                    Concatenated = 1
                 End If
 
                 ' ------- UCS2 (character set does support Arabic characters and almost every language character)...
@@ -236,7 +228,7 @@ EndStep:
                 If txtSMS.TextLength > 70 Then
                     ' ------- Concatenated SMS...
                     SMSObject = New SMS.Encoder.ConcatenatedShortMessage
-                    popoops = 1
+                    Concatenated = 1
                 End If
         End Select
 
@@ -279,7 +271,7 @@ EndStep:
 
         Dim PDUCodes As String()
 
-        If popoops = 0 Then
+        If Concatenated = 0 Then
             ReDim PDUCodes(0)
             PDUCodes(0) = SMSObject.GetSMSPDUCode()
         Else
@@ -435,7 +427,6 @@ L1:
 
 
 
-ReThis:
 
         Dim Answer As Integer = MsgBox("هل تريد ارسال الرسالة الى الخطوط المحددة", MsgBoxStyle.OkCancel + MsgBoxStyle.Question, "نجم المبيعات")
         If Answer = MsgBoxResult.Cancel Then
@@ -510,14 +501,14 @@ EndStep:
 
     Private Sub txtSMS_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSMS.TextChanged
         On Error Resume Next
-        Dim cfsi As Integer
+        Dim Parts As Integer
 
         ' A text of up to one limit is one part, and each further limit or part of it adds one. For
         ' example, 70 characters with a limit of 70 shows "70/70 ( 1 )" and 71 shows "71/140 ( 2 )".
-        cfsi = Int(Math.Max(txtSMS.Text.Length - 1, 0) / SmsMaxLength) + 1
+        Parts = Int(Math.Max(txtSMS.Text.Length - 1, 0) / SmsMaxLength) + 1
 
 
-        lblSmsLength.Text = txtSMS.Text.Length.ToString & "/" & (cfsi * SmsMaxLength).ToString & " ( " & cfsi.ToString & " ) "
+        lblSmsLength.Text = txtSMS.Text.Length.ToString & "/" & (Parts * SmsMaxLength).ToString & " ( " & Parts.ToString & " ) "
     End Sub
 
     Private Sub chkLang_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLang.CheckedChanged
